@@ -8,7 +8,7 @@ Imports System.Drawing.Printing.PrinterSettings
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem.Click
 
 
 
@@ -265,21 +265,7 @@ Partial Public Class Form1
 
                 ' The columns are built after the tag scan, so ToggleUnitsMenu has already run for
                 ' the file's x10x line before the unit labels are read.
-                ListView1.View = View.Details
-
-                ListView1.Columns.Add("Reading", 52, HorizontalAlignment.Center)
-                ListView1.Columns.Add("ET, s", 71, HorizontalAlignment.Center)
-                ListView1.Columns.Add("Load, " & unitLoad, 59, HorizontalAlignment.Center)
-                ListView1.Columns.Add("Travel, " & unitLength, 68, HorizontalAlignment.Center)
-                ListView1.Columns.Add("Stress, " & unitKforce, 74, HorizontalAlignment.Center)
-                ListView1.Columns.Add("Strain, %", 55, HorizontalAlignment.Center)
-                Dim POREPRESS As String = "Pore P"
-                ' The pore column header follows the saved TEST setting, not the x12x test type
-                ' read from this file.
-                If My.Settings1.Default.TEST = "UU Unconsolidated Undrained" Then
-                    POREPRESS = "Conf Pr"
-                End If
-                ListView1.Columns.Add(POREPRESS, 55, HorizontalAlignment.Center)
+                AddTableColumns()
                 ' Each row between the two markers needs at least seven comma-separated fields, or
                 ' the exception ends the load at that row.
                 For s As Integer = ReadingNumber To StressStrain
@@ -313,10 +299,31 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' Puts up the seven columns of the readings table, labelled in the current units.
+    ''' </summary>
+    Private Sub AddTableColumns()
+        ListView1.View = View.Details
+
+        ListView1.Columns.Add("Reading", 52, HorizontalAlignment.Center)
+        ListView1.Columns.Add("ET, s", 71, HorizontalAlignment.Center)
+        ListView1.Columns.Add("Load, " & unitLoad, 59, HorizontalAlignment.Center)
+        ListView1.Columns.Add("Travel, " & unitLength, 68, HorizontalAlignment.Center)
+        ListView1.Columns.Add("Stress, " & unitKforce, 74, HorizontalAlignment.Center)
+        ListView1.Columns.Add("Strain, %", 55, HorizontalAlignment.Center)
+        Dim POREPRESS As String = "Pore P"
+        ' The pore column header follows the saved TEST setting, not the x12x test type
+        ' read from this file.
+        If My.Settings1.Default.TEST = "UU Unconsolidated Undrained" Then
+            POREPRESS = "Conf Pr"
+        End If
+        ListView1.Columns.Add(POREPRESS, 55, HorizontalAlignment.Center)
+    End Sub
+
+    ''' <summary>
     ''' Displacement view on: the displacement graph is shown and the choice is saved at once so it
     ''' survives a restart.
     ''' </summary>
-    Private Sub CheckPenetration_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckPenetration_CheckedChanged(sender As Object, e As EventArgs) Handles CheckPenetration.CheckedChanged
         If CheckPenetration.Checked Then
             My.Settings1.Default.GraphDisplacement = True
             pbDisplacement.Visible = True
@@ -333,7 +340,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Mirror of the handler above. Only this one redraws the graph after a change.
     ''' </summary>
-    Private Sub CheckStrain_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckStrain_CheckedChanged(sender As Object, e As EventArgs) Handles CheckStrain.CheckedChanged
         If CheckStrain.Checked Then
             My.Settings1.Default.GraphDisplacement = False
             pbDisplacement.Visible = False

@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewToolStripMenuItem.Click
         ' Preview needs an open data file, because the report is built from it.
         If Not current_file = "" Then
             If Me.ListView1.Items.Count <= 13 Then
@@ -27,7 +27,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
         If Not current_file = "" Then
             If Me.ListView1.Items.Count <= 13 Then
                 numPages = 1
@@ -68,7 +68,7 @@ Partial Public Class Form1
     ''' Simulated readings for practice runs. They advance only while a test is running and keep
     ''' accumulating from tick to tick.
     ''' </summary>
-    Private Sub TimerPractice_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerPractice_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerPractice.Tick
         If testRunning = True Then
             ' Units come from the saved settings, not from the units field. In English units the
             ' load rises 0.6 lb per tick until displacement reaches 0.7 in, then falls 0.4 lb per
@@ -112,7 +112,7 @@ Partial Public Class Form1
         frm.Show()
     End Sub
 
-    Private Sub ExportToGeosystemToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExportToGeosystemToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToGeosystemToolStripMenuItem.Click
         ' The text is rebuilt from scratch on each export. Most of the tables are fixed
         ' placeholder values; only height, diameter and the shear rows come from the form and the
         ' file.
@@ -359,23 +359,23 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub BoxCOM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BoxCOM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BoxCOM.SelectedIndexChanged
         ' The chosen port is saved to the settings on every change, so it survives a restart.
         My.Settings1.Default.PortCOM = Me.BoxCOM.Text
         My.Settings1.Default.Save()
     End Sub
 
-    Private Sub OpenToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OpenToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenToolStripMenuItem1.Click
         ' Menu aliases pass Nothing for sender and e, so the target handlers must not use either
         ' argument.
         Me.OpenToolStripMenuItem_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub PreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewToolStripMenuItem.Click
         Me.PrintPreviewToolStripMenuItem_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub PrintToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem1.Click
         Me.PrintToolStripMenuItem_Click(Nothing, Nothing)
     End Sub
 
@@ -400,7 +400,7 @@ Partial Public Class Form1
         ' file has no comma, so the loop below drops it, and this string is the only copy that
         ' gets written back.
         If fileHasSketchImage Then
-            sImg = GetStringFromImage(pbSketch.Image)
+            sImg = diaSettings.GetStringFromImage(pbSketch.Image)
         End If
 
         RichSaveHolder.Clear()
@@ -462,11 +462,11 @@ Partial Public Class Form1
         RichSaveHolder.AppendText(sImg & vbCrLf)
     End Sub
 
-    Private Sub SaveToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem1.Click
         SaveFile()
     End Sub
 
-    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
         SaveFile()
     End Sub
 

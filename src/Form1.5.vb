@@ -14,16 +14,7 @@ Partial Public Class Form1
                 HardSavePopulateHolder()
 
                 SaveFileDialog1.Filter = "Prineria (*.trx)|*.trx"
-                If current_file = "" Then
-                    SaveFileDialog1.FileName = tProject.Text + "PRINERIA " + tBoringPoint.Text
-                Else
-                    ' Suggests the current name without its folder or extension. Replace removes
-                    ' every ".trx" in the name, so "A1.trx" gives "A1".
-                    Dim i As Integer = current_file.LastIndexOf("\")
-                    Dim cf1 As String = current_file.Substring(i + 1, current_file.Length - i - 1)
-                    Dim cf2 As String = cf1.Replace(".trx", "")
-                    SaveFileDialog1.FileName = cf2
-                End If
+                SaveFileDialog1.FileName = SuggestedFileName()
 
                 If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
 
@@ -49,13 +40,29 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub SaveAsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' The name that Save As and Set File suggest for the test file.
+    ''' </summary>
+    Private Function SuggestedFileName() As String
+        If current_file = "" Then
+            Return tProject.Text + "PRINERIA " + tBoringPoint.Text
+        Else
+            ' Suggests the current name without its folder or extension. Replace removes
+            ' every ".trx" in the name, so "A1.trx" gives "A1".
+            Dim i As Integer = current_file.LastIndexOf("\")
+            Dim cf1 As String = current_file.Substring(i + 1, current_file.Length - i - 1)
+            Dim cf2 As String = cf1.Replace(".trx", "")
+            Return cf2
+        End If
+    End Function
+
+    Private Sub SaveAsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveAsToolStripMenuItem.Click
 
         SaveAsFile()
 
     End Sub
 
-    Private Sub SaveAsToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub SaveAsToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SaveAsToolStripMenuItem1.Click
 
         SaveAsFile()
 
@@ -143,13 +150,13 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub NewToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NewToolStripMenuItem.Click
 
         NewFileFlush()
 
     End Sub
 
-    Private Sub NewToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub NewToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles NewToolStripMenuItem1.Click
 
         NewFileFlush()
 
@@ -181,47 +188,50 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub HelpToolStripMenuItem2_Click(sender As Object, e As EventArgs)
+    Private Sub HelpToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem2.Click
 
         HelpToolStripMenuItem1_Click(Nothing, Nothing)
 
     End Sub
 
-    Private Sub tHeight_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub tHeight_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tHeight.KeyPress
         e.Handled = Not (Char.IsNumber(e.KeyChar) _
         OrElse e.KeyChar = "." _
         OrElse Char.IsControl(e.KeyChar))
     End Sub
 
-    Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TextBox3_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox3.KeyPress
 
         'numbers and the backspace only
         e.Handled = Not (Char.IsNumber(e.KeyChar) OrElse Char.IsControl(e.KeyChar))
 
     End Sub
 
-    Private Sub TextStopPeak_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TextStopPeak_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextStopPeak.KeyPress
         'numbers and the backspace only
         e.Handled = Not (Char.IsNumber(e.KeyChar) OrElse Char.IsControl(e.KeyChar))
     End Sub
 
 
     ''' <summary>
-    ''' A non-numeric value is rejected and the stored setting is restored to the box.
+    ''' A non-numeric value is rejected and the stored setting is restored to the box. The peak box
+    ''' keeps DROPS and the strain box DROPS_STRAIN.
     ''' </summary>
-    Private Sub TextStop_Leave(sender As Object, e As EventArgs)
-        If IsNumeric(TextStopPeak.Text) Then
+    Private Sub TextStop_Leave(sender As Object, e As EventArgs) Handles TextStopPeak.Leave, TextStopStrain.Leave
+        Dim box As TextBox = sender
+        Dim setting As String = If(box Is TextStopStrain, "DROPS_STRAIN", "DROPS")
+        If IsNumeric(box.Text) Then
             'save value
-            My.Settings1.Default.DROPS = TextStopPeak.Text
+            My.Settings1.Default(setting) = box.Text
             My.Settings1.Default.Save()
         Else
             'reset value
             MessageBox.Show("Drops must be numeric.")
-            TextStopPeak.Text = My.Settings1.Default.DROPS
+            box.Text = My.Settings1.Default(setting)
         End If
     End Sub
 
-    Private Sub CheckStop_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckStop_CheckedChanged(sender As Object, e As EventArgs) Handles CheckStop.CheckedChanged
 
         ' The choice is stored immediately, so it carries over to the next session.
         If CheckStop.Checked Then
@@ -236,7 +246,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub CheckDev_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckDev_CheckedChanged(sender As Object, e As EventArgs) Handles CheckDev.CheckedChanged
         If CheckDev.Checked Then
 
             ' Simulation may only start while the ports are closed.
@@ -468,7 +478,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button11_Click(sender As Object, e As EventArgs)
+    Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
         MotorUP()
         Button11.Enabled = False
         Button12.Enabled = True
@@ -488,7 +498,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button12_Click(sender As Object, e As EventArgs)
+    Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         MotorSTOP()
         Button11.Enabled = True
         Button12.Enabled = False
@@ -506,7 +516,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button10_Click(sender As Object, e As EventArgs)
+    Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         MotorDOWN()
         Button11.Enabled = False
         Button12.Enabled = True
@@ -520,14 +530,14 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub BoxMotorPort_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub BoxMotorPort_SelectedIndexChanged(sender As Object, e As EventArgs) Handles BoxMotorPort.SelectedIndexChanged
 
         My.Settings1.Default.PortMOTOR = BoxMotorPort.Text
         My.Settings1.Default.Save()
 
     End Sub
 
-    Private Sub BoxTest_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub BoxTest_SelectedIndexChanged(sender As Object, e As EventArgs) Handles BoxTest.SelectedIndexChanged
         ' Any item not matched below is treated as CD Consolidated Drained. The pore pressure
         ' signal is checked and enabled only for CU and CD.
         If BoxTest.SelectedItem = "Unconfined Compression" Then
@@ -594,22 +604,17 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub LtNload_TextChanged(sender As Object, e As EventArgs)
+    Private Sub LtNload_TextChanged(sender As Object, e As EventArgs) Handles LtNload.TextChanged
 
         If testRunning = False Then
             Exit Sub
         End If
 
         Dim cload As Decimal
-        Dim peaknewstop As Decimal
-        Dim strainstop As Decimal
 
-        ' These implicit conversions throw InvalidCastException if any of the three boxes holds
-        ' non-numeric text.
+        ' This implicit conversion throws InvalidCastException if the load holds non-numeric
+        ' text.
         cload = LtNload.Text
-
-        peaknewstop = TextStopPeak.Text
-        strainstop = TextStopStrain.Text
 
         ' A reading is accepted only if it is no more than 15 below the last logged load
         ' (curload), or when simulating. curload changes only when a row is logged, so a sudden
@@ -644,154 +649,7 @@ Partial Public Class Form1
                     'see if the last reading was the peak
                     'has descent started?
 
-                    ReadingNo += 1
-                    If IsNumeric(LtNload.Text) Then curload = CDec(LtNload.Text)
-                    If IsNumeric(LtNdial.Text) Then curdial = LtNdial.Text
-                    ' Travel is an absolute difference, so it is positive whichever way the dial
-                    ' counts.
-                    travel = Abs(curdial - startDial)
-
-                    Dim etime As Decimal
-                    Dim tempsstress As Decimal
-                    Dim tempStrain As Decimal
-
-                    etime = actualET
-                    ' Metric load is kN over area in cm2, and 1 kN/cm2 = 10 MPa, hence the factor
-                    ' of 10. For example, 2.5 kN on 19.63 cm2 gives 2.5 / 19.63 * 10 = 1.2736 MPa.
-                    tempsstress = Round(curload / Area, 2)
-                    If My.Settings1.Default.UNITS = "Metric" Then
-                        tempsstress = Round(curload / Area * 10, 4)
-                    End If
-                    ' Strain is in percent of sample height. For example, 0.12 travel on 2.8
-                    ' height gives 4.29. Area and sheight must be nonzero, because Decimal
-                    ' division by zero throws.
-                    tempStrain = Round((100 * travel) / sheight, 2)
-
-
-                    'UNCONFINED
-                    If curload >= peakLoad Then
-                        peakLoad = curload
-                        tStability.Text = peakLoad.ToString
-                        tFlow.Text = travel.ToString
-                        peakStress = tempsstress
-                        tpStress.Text = tempsstress.ToString
-                        peakStrain = tempStrain
-                        tpStrain.Text = tempStrain.ToString
-
-
-                        'does this make sense when displacement is reversed?
-                        peakPenetration = travel
-
-                    Else
-
-                        ' traveldrops counts logged loads that are neither a new peak nor at least
-                        ' the previous logged load. previous_Sstress holds a load, not a stress.
-                        If curload < previous_Sstress Then
-                            traveldrops += 1
-                        End If
-
-                    End If
-                    previous_Sstress = curload
-
-                    Dim LoadDisplayedinListbox As Decimal
-                    Dim TravelDisplayedinListbox As Decimal
-                    Dim StressDisplayedinListbox As Decimal
-
-                    LoadDisplayedinListbox = curload
-                    TravelDisplayedinListbox = travel
-                    StressDisplayedinListbox = tempsstress
-
-
-                    If My.Settings1.Default.UNITS <> "English" Then
-                        ' Multiplying by 1 changes nothing; these lines only round to 4 places.
-                        StressDisplayedinListbox = Round(StressDisplayedinListbox * 1, 4)
-                        TravelDisplayedinListbox = Round(TravelDisplayedinListbox * 1, 4)
-                        LoadDisplayedinListbox = Round(LoadDisplayedinListbox * 1, 4)
-                    End If
-
-                    maxPenetration = travel
-                    tpDisplacement.Text = TravelDisplayedinListbox.ToString()
-
-                    Dim StringET As String
-                    Dim StringTap As String
-                    Dim StringCrseries As String
-
-                    StringET = Format(etime, "0.0")
-
-                    StringTap = "n/a"
-
-                    If IsNumeric(tNloadPressure.Text) Then StringTap = Format(CDec(tNloadPressure.Text), "0.0")
-
-                    StringCrseries = Format(StressDisplayedinListbox, "0.0")
-
-                    If My.Settings1.Default.UNITS <> "English" Then
-                        StringCrseries = Format(StressDisplayedinListbox, "0.0000")
-                    End If
-
-                    Dim item As ListViewItem
-                    item = ListView1.Items.Add(ReadingNo.ToString)
-                    item.SubItems.Add(StringET)
-                    item.SubItems.Add(LoadDisplayedinListbox.ToString)
-                    item.SubItems.Add(TravelDisplayedinListbox.ToString)
-                    item.SubItems.Add(StringCrseries)
-                    item.SubItems.Add(tempStrain.ToString)
-                    'not done when change to cd curve
-                    item.SubItems.Add(StringTap)
-
-                    Dim lastitem As Integer
-                    ListView1.Focus()
-                    ListView1.SelectedItems.Clear()
-                    lastitem = ListView1.Items.Count - 1
-                    ListView1.Items(lastitem).Focused = True
-
-                    ListView1.Items(lastitem).EnsureVisible()
-                    ListView1.Items(lastitem).Selected = True
-
-                    Dim rateNow As Decimal
-
-                    finalET = etime
-                    finalStrain = tempStrain
-                    ' etime is divided by 60, which gives strain percent per minute of elapsed
-                    ' seconds. For example, 3 % at 180 s gives 3 / 3 = 1.0. etime must be nonzero
-                    ' here.
-                    rateNow = (finalStrain / (finalET / 60))
-                    tRate.Text = Format(rateNow, "0.0")
-                    tpMaxStrain.Text = Format(finalStrain, "0.00")
-
-                    ' The row is appended to the file named in lFile.Text, and the same text goes
-                    ' to RichSaveHolder. SaveAsFile writes that holder out, so the two must stay
-                    ' in step.
-                    Dim writer As New System.IO.StreamWriter(lFile.Text, True)
-                    writer.WriteLine(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString.ToString + ", " + TravelDisplayedinListbox.ToString + ", " + StringCrseries + ", " + tempStrain.ToString + ", " + StringTap)
-
-                    RichSaveHolder.AppendText(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString.ToString _
-                                              + ", " + TravelDisplayedinListbox.ToString + ", " + StringCrseries + ", " + tempStrain.ToString + ", " + StringTap + vbCrLf)
-
-                    writer.Close()
-
-
-                    'draw graphs
-
-                    DrawGraph()
-
-                    'AUTOSTOP
-                    If CheckStop.Checked Then
-
-                        If rbStopPeak.Checked Then
-                            ' The auto-stop threshold is in load units below the recorded peak.
-                            ' For example, peak 250 with drops 20 stops at 230 or less. The strain
-                            ' option stops once strain exceeds the percent in TextStopStrain.
-                            If curload <= (peakLoad - peaknewstop) Then
-                                Call ButtonStop_Click(Nothing, Nothing)
-                            End If
-                        Else
-                            If tempStrain > strainstop Then
-                                Call ButtonStop_Click(Nothing, Nothing)
-
-                            End If
-                        End If
-
-                    End If
+                    RecordReading()
 
                 End If
 
@@ -809,7 +667,171 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub TimerLowering_Tick(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' Records one reading: a table row, the same row appended to the file and to RichSaveHolder,
+    ''' the peaks and result boxes, the graph and the auto stop. The record timer calls it on each
+    ''' tick, and LtNload_TextChanged for the first point on the descent.
+    ''' </summary>
+    Private Sub RecordReading()
+        Dim peaknewstop As Decimal
+        Dim strainstop As Decimal
+
+        ' These implicit conversions throw InvalidCastException if either box holds non-numeric
+        ' text.
+        peaknewstop = TextStopPeak.Text
+        strainstop = TextStopStrain.Text
+
+        ReadingNo += 1
+        If IsNumeric(LtNload.Text) Then curload = CDec(LtNload.Text)
+        If IsNumeric(LtNdial.Text) Then curdial = LtNdial.Text
+        ' Travel is an absolute difference, so it is positive whichever way the dial
+        ' counts.
+        travel = Abs(curdial - startDial)
+
+        Dim etime As Decimal
+        Dim tempsstress As Decimal
+        Dim tempStrain As Decimal
+
+        etime = actualET
+        ' Metric load is kN over area in cm2, and 1 kN/cm2 = 10 MPa, hence the factor
+        ' of 10. For example, 2.5 kN on 19.63 cm2 gives 2.5 / 19.63 * 10 = 1.2736 MPa.
+        tempsstress = Round(curload / Area, 2)
+        If My.Settings1.Default.UNITS = "Metric" Then
+            tempsstress = Round(curload / Area * 10, 4)
+        End If
+        ' Strain is in percent of sample height. For example, 0.12 travel on 2.8
+        ' height gives 4.29. Area and sheight must be nonzero, because Decimal
+        ' division by zero throws.
+        tempStrain = Round((100 * travel) / sheight, 2)
+
+
+        'UNCONFINED
+        If curload >= peakLoad Then
+            peakLoad = curload
+            tStability.Text = peakLoad.ToString
+            tFlow.Text = travel.ToString
+            peakStress = tempsstress
+            tpStress.Text = tempsstress.ToString
+            peakStrain = tempStrain
+            tpStrain.Text = tempStrain.ToString
+
+
+            'does this make sense when displacement is reversed?
+            peakPenetration = travel
+
+        Else
+
+            ' traveldrops counts logged loads that are neither a new peak nor at least
+            ' the previous logged load. previous_Sstress holds a load, not a stress.
+            If curload < previous_Sstress Then
+                traveldrops += 1
+            End If
+
+        End If
+        previous_Sstress = curload
+
+        Dim LoadDisplayedinListbox As Decimal
+        Dim TravelDisplayedinListbox As Decimal
+        Dim StressDisplayedinListbox As Decimal
+
+        LoadDisplayedinListbox = curload
+        TravelDisplayedinListbox = travel
+        StressDisplayedinListbox = tempsstress
+
+
+        If My.Settings1.Default.UNITS <> "English" Then
+            ' Multiplying by 1 changes nothing; these lines only round to 4 places.
+            StressDisplayedinListbox = Round(StressDisplayedinListbox * 1, 4)
+            TravelDisplayedinListbox = Round(TravelDisplayedinListbox * 1, 4)
+            LoadDisplayedinListbox = Round(LoadDisplayedinListbox * 1, 4)
+        End If
+
+        maxPenetration = travel
+        tpDisplacement.Text = TravelDisplayedinListbox.ToString()
+
+        Dim StringET As String
+        Dim StringTap As String
+        Dim StringCrseries As String
+
+        StringET = Format(etime, "0.0")
+
+        StringTap = "n/a"
+
+        If IsNumeric(tNloadPressure.Text) Then StringTap = Format(CDec(tNloadPressure.Text), "0.0")
+
+        StringCrseries = Format(StressDisplayedinListbox, "0.0")
+
+        If My.Settings1.Default.UNITS <> "English" Then
+            StringCrseries = Format(StressDisplayedinListbox, "0.0000")
+        End If
+
+        Dim item As ListViewItem
+        item = ListView1.Items.Add(ReadingNo.ToString)
+        item.SubItems.Add(StringET)
+        item.SubItems.Add(LoadDisplayedinListbox.ToString)
+        item.SubItems.Add(TravelDisplayedinListbox.ToString)
+        item.SubItems.Add(StringCrseries)
+        item.SubItems.Add(tempStrain.ToString)
+        'not done when change to cd curve
+        item.SubItems.Add(StringTap)
+
+        Dim lastitem As Integer
+        ListView1.Focus()
+        ListView1.SelectedItems.Clear()
+        lastitem = ListView1.Items.Count - 1
+        ListView1.Items(lastitem).Focused = True
+
+        ListView1.Items(lastitem).EnsureVisible()
+        ListView1.Items(lastitem).Selected = True
+
+        Dim rateNow As Decimal
+
+        finalET = etime
+        finalStrain = tempStrain
+        ' etime is divided by 60, which gives strain percent per minute of elapsed
+        ' seconds. For example, 3 % at 180 s gives 3 / 3 = 1.0. etime must be nonzero
+        ' here.
+        rateNow = (finalStrain / (finalET / 60))
+        tRate.Text = Format(rateNow, "0.0")
+        tpMaxStrain.Text = Format(finalStrain, "0.00")
+
+        ' The row is appended to the file named in lFile.Text, and the same text goes
+        ' to RichSaveHolder. SaveAsFile writes that holder out, so the two must stay
+        ' in step.
+        Dim writer As New System.IO.StreamWriter(lFile.Text, True)
+        writer.WriteLine(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString.ToString + ", " + TravelDisplayedinListbox.ToString + ", " + StringCrseries + ", " + tempStrain.ToString + ", " + StringTap)
+
+        RichSaveHolder.AppendText(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString.ToString _
+                                  + ", " + TravelDisplayedinListbox.ToString + ", " + StringCrseries + ", " + tempStrain.ToString + ", " + StringTap + vbCrLf)
+
+        writer.Close()
+
+
+        'draw graphs
+
+        DrawGraph()
+
+        'AUTOSTOP
+        If CheckStop.Checked Then
+
+            If rbStopPeak.Checked Then
+                ' The auto-stop threshold is in load units below the recorded peak.
+                ' For example, peak 250 with drops 20 stops at 230 or less. The strain
+                ' option stops once strain exceeds the percent in TextStopStrain.
+                If curload <= (peakLoad - peaknewstop) Then
+                    Call ButtonStop_Click(Nothing, Nothing)
+                End If
+            Else
+                If tempStrain > strainstop Then
+                    Call ButtonStop_Click(Nothing, Nothing)
+
+                End If
+            End If
+
+        End If
+    End Sub
+
+    Private Sub TimerLowering_Tick(sender As Object, e As EventArgs) Handles TimerLowering.Tick
 
         TimerLoweringET += 0.5
 
@@ -831,7 +853,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TimerRaising_Tick(sender As Object, e As EventArgs)
+    Private Sub TimerRaising_Tick(sender As Object, e As EventArgs) Handles TimerRaising.Tick
 
         TimerRaisingET += 0.5
 
@@ -846,7 +868,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub TimerDown_Tick(sender As Object, e As EventArgs)
+    Private Sub TimerDown_Tick(sender As Object, e As EventArgs) Handles TimerDown.Tick
 
         TimerDownET += 0.5
 
@@ -857,14 +879,14 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub tProject_Enter(sender As Object, e As System.EventArgs)
+    Private Sub tProject_Enter(sender As Object, e As System.EventArgs) Handles tProject.Enter
 
         tProject.SelectAll()
         tProject.Text = open_tsKeyboard("PROJECT ID", tProject.Text, True)
 
     End Sub
 
-    Private Sub tBoringPoint_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub tBoringPoint_Enter(sender As System.Object, e As System.EventArgs) Handles tBoringPoint.Enter
 
         tBoringPoint.SelectAll()
 
@@ -872,70 +894,70 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub tDepth_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub tDepth_Enter(sender As System.Object, e As System.EventArgs) Handles tDepth.Enter
 
         tDepth.SelectAll()
         tDepth.Text = open_tsKeyboard("SAMPLE DEPTH", tDepth.Text, True)
 
     End Sub
 
-    Private Sub tSoil_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub tSoil_Enter(sender As System.Object, e As System.EventArgs) Handles tSoil.Enter
 
         tSoil.SelectAll()
         tSoil.Text = open_tsKeyboard("SOIL TYPE", tSoil.Text, True)
 
     End Sub
 
-    Private Sub TextBox1_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox1_Enter(sender As System.Object, e As System.EventArgs) Handles TextBox1.Enter
 
         TextBox1.SelectAll()
         TextBox1.Text = open_tsNumericKeypad("CHAMBER PRESSURE", TextBox1.Text, False, True)
 
     End Sub
 
-    Private Sub tWidth_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub tWidth_Enter(sender As System.Object, e As System.EventArgs) Handles tWidth.Enter
 
         tWidth.SelectAll()
         tWidth.Text = open_tsNumericKeypad("SAMPLE DIAMETER", tWidth.Text, False, True)
 
     End Sub
 
-    Private Sub tHeight_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub tHeight_Enter(sender As System.Object, e As System.EventArgs) Handles tHeight.Enter
 
         tHeight.SelectAll()
         tHeight.Text = open_tsNumericKeypad("SAMPLE HEIGHT", tHeight.Text, False, True)
 
     End Sub
 
-    Private Sub tMoisture_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub tMoisture_Enter(sender As System.Object, e As System.EventArgs) Handles tMoisture.Enter
 
         tMoisture.SelectAll()
         tMoisture.Text = open_tsNumericKeypad("SAMPLE MOISTURE CONTENT", tMoisture.Text, False, True)
 
     End Sub
 
-    Private Sub tDd_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub tDd_Enter(sender As System.Object, e As System.EventArgs) Handles tDd.Enter
 
         tDd.SelectAll()
         tDd.Text = open_tsNumericKeypad("SAMPLE DRY DENSITY", tDd.Text, False, True)
 
     End Sub
 
-    Private Sub TextBox2_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox2_Enter(sender As System.Object, e As System.EventArgs) Handles TextBox2.Enter
 
         TextBox2.SelectAll()
         TextBox2.Text = open_tsNumericKeypad("INITIAL PORE PRESSURE", TextBox2.Text, False, True)
 
     End Sub
 
-    Private Sub TextBox4_Enter(sender As System.Object, e As System.EventArgs)
+    Private Sub TextBox4_Enter(sender As System.Object, e As System.EventArgs) Handles TextBox4.Enter
 
         TextBox4.SelectAll()
         TextBox4.Text = open_tsNumericKeypad("BACK PRESSURE", TextBox4.Text, False, True)
 
     End Sub
 
-    Private Sub PDFToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PDFToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PDFToolStripMenuItem.Click
         ExportToPDFToolStripMenuItem_Click(Nothing, Nothing)
 
     End Sub

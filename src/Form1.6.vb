@@ -50,7 +50,7 @@ Partial Public Class Form1
                 ' with its message in a box. Errors before Save leave no file written; an error
                 ' from Process.Start comes after the file already exists.
                 Try
-                    Dim myPen As XPen = New XPen(Color.Gray, 1)
+                    Dim myPen As XPen = New XPen(XColors.Gray, 1)
                     Dim myFont As XFont = New XFont("TimesRoman", 8, XFontStyle.Bold)
 
                     Dim ArialBoldFont14 As XFont = New XFont("Arial", 14, XFontStyle.Underline Or XFontStyle.Bold)
@@ -61,15 +61,15 @@ Partial Public Class Form1
                     Dim ArialBoldFont8_ul As XFont = New XFont("Arial", 8, XFontStyle.Underline)
                     Dim ArialBoldFont10_Title As XFont = New XFont("Arial", 10, XFontStyle.Bold)
                     Dim time_fontSmall As XFont = New XFont("Arial", 7, XFontStyle.Regular)
-                    Dim pen_blackTHICK As XPen = New XPen(Color.Black, 2)
+                    Dim pen_blackTHICK As XPen = New XPen(XColors.Black, 2)
                     Dim myFont12Bold As XFont = New XFont("Arial", 12, XFontStyle.Bold)
 
                     Dim strucf As XFont = New XFont("Arial", 9, XFontStyle.Bold Or XFontStyle.Underline)
-                    Dim pen_red As XPen = New XPen(Color.Red, 1)
-                    Dim pen_blue As XPen = New XPen(Color.Blue, 1)
-                    Dim pen_black As XPen = New XPen(Color.Gray, 1)
-                    Dim pen_GRAY As XPen = New XPen(Color.Gray, 1)
-                    Dim pen_GRAY_DASH As XPen = New XPen(Color.LightGray, 1)
+                    Dim pen_red As XPen = New XPen(XColors.Red, 1)
+                    Dim pen_blue As XPen = New XPen(XColors.Blue, 1)
+                    Dim pen_black As XPen = New XPen(XColors.Gray, 1)
+                    Dim pen_GRAY As XPen = New XPen(XColors.Gray, 1)
+                    Dim pen_GRAY_DASH As XPen = New XPen(XColors.LightGray, 1)
                     pen_GRAY_DASH.DashStyle = XDashStyle.Dash
 
                     ' Worked numbers: 0 to 12 table rows give 1, 13 to 56 give 2, and 57 to 100
@@ -186,7 +186,7 @@ Partial Public Class Form1
                         Dim width As Int32 = Convert.ToInt32(pbSketch.Width * 0.58)
                         Dim height As Int32 = Convert.ToInt32(pbSketch.Height * 0.58)
 
-                        XG.DrawImage(pbSketch.Image, 425, 367, width, height)
+                        XG.DrawImage(XImage.FromStream(New MemoryStream(CType(New ImageConverter().ConvertTo(pbSketch.Image, GetType(Byte())), Byte()))), 425, 367, width, height)
                     End If
 
                     ' The axis title follows CheckStrain, the same flag that picks the strain or
@@ -543,7 +543,7 @@ Partial Public Class Form1
                         End If
                     Next
 
-                    Dim myPeng As Pen = New Pen(Color.Black, 3)
+                    Dim myPeng As XPen = New XPen(XColors.Black, 3)
                     ' The page border is 548 by 728 from (32, 32), ending at x 580 and y 760. The
                     ' footer band runs from y 698 to 760 and is split at x 274 into a company cell
                     ' and a project cell.
@@ -560,7 +560,7 @@ Partial Public Class Form1
                     ' shorter ones, including an empty one, skip it. The logo is forced into a 47
                     ' by 47 square, so a non-square image is stretched.
                     If My.Settings1.Default.COMPANY_LOGO.Length > 10 Then
-                        XG.DrawImage(GetImageFromString(My.Settings1.Default.COMPANY_LOGO), 39, 700 + 3, 47, 47)
+                        XG.DrawImage(XImage.FromStream(New MemoryStream(Convert.FromBase64String(My.Settings1.Default.COMPANY_LOGO))), 39, 700 + 3, 47, 47)
                     End If
 
                     Dim ArialBold As XFont = New XFont("Arial", 16, XFontStyle.Bold)

@@ -1,0 +1,219 @@
+Imports System.IO
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Puts the saved settings into the controls and lists the machine's serial ports.
+    ''' </summary>
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        units = My.Settings1.Default.UNITS
+        ToggleUnitsMenu(units)
+        BoxTest.SelectedItem = My.Settings1.Default.TEST
+        If My.Settings1.Default.GraphDisplacement Then
+            CheckPenetration.Checked = True
+        Else
+            CheckStrain.Checked = True
+        End If
+        TextStopPeak.Text = My.Settings1.Default.DROPS
+        TextStopStrain.Text = My.Settings1.Default.DROPS_STRAIN
+        CheckStop.Checked = My.Settings1.Default.AUTO_STOP
+        toggleAutoStop(My.Settings1.Default.AUTO_STOP, My.Settings1.Default.AUTO_STOP_INDEX)
+        TextBox3.Text = My.Settings1.Default.Freq
+        cDelay.Checked = My.Settings1.Default.DELAY
+        tDelay.Text = My.Settings1.Default.DELAY_TIME
+        tWidth.Text = My.Settings1.Default.Width
+        tHeight.Text = My.Settings1.Default.Height
+        pMotorRetrofit.Visible = My.Settings1.Default.MOTOR_CONTROL
+        BoxCOM.Items.AddRange(IO.Ports.SerialPort.GetPortNames())
+        BoxMotorPort.Items.AddRange(IO.Ports.SerialPort.GetPortNames())
+        BoxCOM.SelectedItem = My.Settings1.Default.PortCOM
+        BoxMotorPort.SelectedItem = My.Settings1.Default.PortMOTOR
+        AddDirtyEvent(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Enables the auto-stop choices when on and disables them when off. Index 1 chooses the drop
+    ''' below peak, 2 the strain.
+    ''' </summary>
+    Private Sub toggleAutoStop(ByVal onOff As Boolean, ByVal index As Integer)
+        rbStopPeak.Enabled = onOff
+        rbStopStrain.Enabled = onOff
+        TextStopPeak.Enabled = onOff
+        TextStopStrain.Enabled = onOff
+        If index = 1 Then
+            rbStopPeak.Checked = True
+        ElseIf index = 2 Then
+            rbStopStrain.Checked = True
+        End If
+    End Sub
+
+    Private Sub rbStop_CheckedChanged(sender As Object, e As EventArgs) Handles rbStopPeak.CheckedChanged, rbStopStrain.CheckedChanged
+        If rbStopPeak.Checked Then
+            My.Settings1.Default.AUTO_STOP_INDEX = 1
+        ElseIf rbStopStrain.Checked Then
+            My.Settings1.Default.AUTO_STOP_INDEX = 2
+        End If
+        My.Settings1.Default.Save()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the popup keyboard when Keyboards is on and returns what was typed when it closes with
+    ''' OK or Tab. Cancel, or Keyboards off, gives back the old text.
+    ''' </summary>
+    Private Function open_tsKeyboard(ByVal title As String, ByVal oldText As String, ByVal caps As Boolean) As String
+        If Not My.Settings1.Default.Keyboards Then Return oldText
+        Dim frmKeyboard As New tsKeyboard()
+        frmKeyboard.Text = title
+        frmKeyboard.Title = title
+        frmKeyboard.exValue = oldText
+        frmKeyboard.CAPS = caps
+        Dim answer As DialogResult = frmKeyboard.ShowDialog()
+        If answer = DialogResult.OK OrElse answer = DialogResult.Yes Then Return frmKeyboard.Data
+        Return oldText
+    End Function
+
+    ''' <summary>
+    ''' The same keyboard, whose digit, sign and decimal keys serve numbers; an entry that is not a
+    ''' number keeps the old text.
+    ''' </summary>
+    Private Function open_tsNumericKeypad(ByVal title As String, ByVal oldText As String, ByVal caps As Boolean, ByVal allowDecimal As Boolean) As String
+        Dim entry As String = open_tsKeyboard(title, oldText, caps)
+        If IsNumeric(entry) Then Return entry
+        Return oldText
+    End Function
+
+    Private Sub HelpToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem1.Click
+        AboutToolStripMenuItem_Click(Nothing, Nothing)
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub SettingsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SettingsToolStripMenuItem.Click
+        Dim dia As New diaSettings()
+        dia.ShowDialog()
+        units = My.Settings1.Default.UNITS
+        ToggleUnitsMenu(units)
+        pMotorRetrofit.Visible = My.Settings1.Default.MOTOR_CONTROL
+    End Sub
+
+    ''' <summary>
+    ''' Set File: writes the head of a new test file, makes it the current file and puts up the
+    ''' table. The head holds the tagged lines x1x to x18x, filled from the form as a save fills
+    ''' them, and the column line.
+    ''' </summary>
+    Private Sub bFile_Click(sender As Object, e As EventArgs) Handles bFile.Click
+        SaveFileDialog1.Filter = "Prineria (*.trx)|*.trx"
+        SaveFileDialog1.FileName = SuggestedFileName()
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+
+        tHDratio.Text = ""
+        If IsNumeric(tHeight.Text) AndAlso IsNumeric(tWidth.Text) AndAlso Val(tWidth.Text) <> 0 Then
+            tHDratio.Text = Format(CDec(tHeight.Text) / CDec(tWidth.Text), "0.00")
+        End If
+        Dim head As String = ""
+        For tag As Integer = 1 To 18
+            head &= "x" & tag & "x," & If(tag = 9, "Ht/Dia Ratio," & tHDratio.Text, "") & vbCrLf
+        Next
+        File.WriteAllText(SaveFileDialog1.FileName, head & "Reading No, ET-sec, Force, Travel, Stress, Strain, Pore" & vbCrLf)
+        current_file = SaveFileDialog1.FileName
+        lFile.Text = current_file
+        HardSavePopulateHolder()
+        File.WriteAllText(current_file, RichSaveHolder.Text)
+
+        ListView1.Clear()
+        AddTableColumns()
+        ClearGraph()
+        ButtonStart.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Start Test: the sample's diameter and height give Area (in2, or cm2 from mm) and sheight.
+    ''' With Start Delay checked, TimerDelay counts tDelay seconds down before the test starts.
+    ''' </summary>
+    Private Sub ButtonStart_Click(sender As Object, e As EventArgs) Handles ButtonStart.Click
+        If Not IsNumeric(tWidth.Text) OrElse Not IsNumeric(tHeight.Text) Then
+            MessageBox.Show("Enter the sample's diameter and height.")
+            Exit Sub
+        End If
+        Area = CDec(Math.PI) * CDec(tWidth.Text) * CDec(tWidth.Text) / 4
+        If My.Settings1.Default.UNITS = "Metric" Then
+            Area = Area / 100
+        End If
+        sheight = CDec(tHeight.Text)
+        If IsNumeric(LtNdial.Text) Then startDial = CDec(LtNdial.Text)
+        ReadingNo = 0
+        traveldrops = 0
+
+        ButtonStart.Enabled = False
+        ButtonStop.Enabled = True
+        bFile.Enabled = False
+        ChangeBackColors(4)
+        If cDelay.Checked AndAlso Val(tDelay.Text) > 0 Then
+            timer_countdown = CInt(Val(tDelay.Text))
+            LabelMessageBox.Text = "Test starts in " & timer_countdown & " s"
+            TimerDelay.Enabled = True
+        Else
+            StartTest()
+        End If
+    End Sub
+
+    Private Sub TimerDelay_Tick(sender As Object, e As EventArgs) Handles TimerDelay.Tick
+        timer_countdown -= 1
+        LabelMessageBox.Text = "Test starts in " & timer_countdown & " s"
+        If timer_countdown <= 0 Then
+            TimerDelay.Enabled = False
+            LabelMessageBox.Text = ""
+            StartTest()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Starts the elapsed-time timer and the record timer, which records every TextBox3 seconds.
+    ''' </summary>
+    Private Sub StartTest()
+        et = 0
+        actualET = 0
+        testRunning = True
+        TimerET.Enabled = True
+        TimerTest.Interval = Math.Max(1, CInt(Val(TextBox3.Text))) * 1000
+        TimerTest.Enabled = True
+    End Sub
+
+    Private Sub TimerET_Tick(sender As Object, e As EventArgs) Handles TimerET.Tick
+        et += TimerET.Interval / 1000
+        actualET = et
+        LabelET.Text = Format(et, "0.0")
+    End Sub
+
+    Private Sub TimerTest_Tick(sender As Object, e As EventArgs) Handles TimerTest.Tick
+        If testRunning Then RecordReading()
+    End Sub
+
+    ''' <summary>
+    ''' Stop Test, which the auto stop calls too: stops the timers, then appends the separator and
+    ''' the results x31x to x37x to the file and to RichSaveHolder.
+    ''' </summary>
+    Private Sub ButtonStop_Click(sender As Object, e As EventArgs) Handles ButtonStop.Click
+        TimerDelay.Enabled = False
+        TimerTest.Enabled = False
+        TimerET.Enabled = False
+        ButtonStop.Enabled = False
+        bFile.Enabled = True
+        If Not testRunning Then Exit Sub
+        testRunning = False
+
+        Dim results As String = "-----------,-----------,------------" & vbCrLf &
+            "x31x,Peak Load," & tStability.Text & vbCrLf &
+            "x32x,Displacement at Peak," & tFlow.Text & vbCrLf &
+            "x33x,Peak Stress," & tpStress.Text & vbCrLf &
+            "x34x,Strain at Peak," & tpStrain.Text & vbCrLf &
+            "x35x,Max Displacement," & tpDisplacement.Text & vbCrLf &
+            "x36x,Strain Rate," & tRate.Text & vbCrLf &
+            "x37x,Max Strain," & tpMaxStrain.Text & vbCrLf
+        File.AppendAllText(lFile.Text, results)
+        RichSaveHolder.AppendText(results)
+    End Sub
+End Class

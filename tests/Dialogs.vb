@@ -1,0 +1,64 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Answers the program's modal dialogs from a WinForms timer started before the click, and runs
+''' the message loop while the program's own timers work.
+''' </summary>
+Friend Module Dialogs
+
+    ''' <summary>Runs the action on the next modal dialog that opens.</summary>
+    Public Sub Answer(action As Action(Of Form))
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
+                               If dialog Is Nothing Then Exit Sub
+                               t.Stop()
+                               action(dialog)
+                           End Sub
+        t.Start()
+    End Sub
+
+    ''' <summary>Types the path into the next file dialog and presses Save or Open.</summary>
+    Public Sub AnswerFile(path As String)
+        Answer(Sub(dialog)
+                   dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                   dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>Closes the next message box; its text goes to the list.</summary>
+    Public Sub AnswerMessage(messages As List(Of String))
+        Answer(Sub(dialog)
+                   messages.Add(CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)))
+                   dialog.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>Runs the message loop for the given seconds, or until the condition holds.</summary>
+    Public Sub Pump(seconds As Double, Optional until As Func(Of Boolean) = Nothing)
+        Dim stopAt As Date = Now.AddSeconds(seconds)
+        While Now < stopAt AndAlso (until Is Nothing OrElse Not until())
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    ''' <summary>A shown Form1 on default settings, with the popup keyboard off.</summary>
+    Public Function NewForm1() As PRINERIA.Form1
+        Global.PRINERIA.My.Settings1.Default.Reset()
+        Global.PRINERIA.My.Settings1.Default.Keyboards = False
+        Dim f As New PRINERIA.Form1()
+        f.Show()
+        Return f
+    End Function
+
+    Public Function TempFile(name As String) As String
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "prineria-tests")
+        IO.Directory.CreateDirectory(folder)
+        Dim path As String = IO.Path.Combine(folder, name)
+        IO.File.Delete(path)
+        Return path
+    End Function
+End Module
