@@ -117,6 +117,7 @@ Partial Public Class Form1
         actualPeakLoad = 0
         actualPeaket = 0
         peakreached = False
+        fileHasSketchImage = False
 
         btnOpenPorts.Visible = True
         btnClosePorts.Visible = False

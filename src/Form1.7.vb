@@ -202,6 +202,7 @@ Partial Public Class Form1
         TimerET.Enabled = False
         ButtonStop.Enabled = False
         bFile.Enabled = True
+        CheckBox1.Visible = True
         If Not testRunning Then Exit Sub
         testRunning = False
 
@@ -215,5 +216,37 @@ Partial Public Class Form1
             "x37x,Max Strain," & tpMaxStrain.Text & vbCrLf
         File.AppendAllText(lFile.Text, results)
         RichSaveHolder.AppendText(results)
+    End Sub
+
+    ''' <summary>
+    ''' Failure Image shows or hides the sketch and its buttons, and Save and the PDF carry the
+    ''' sketch only while it is checked.
+    ''' </summary>
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
+        fileHasSketchImage = CheckBox1.Checked
+        pbSketch.Visible = CheckBox1.Checked
+        btnFailure.Visible = CheckBox1.Checked
+        Button1.Visible = CheckBox1.Checked
+        Button2.Visible = CheckBox1.Checked
+    End Sub
+
+    Private Sub btnFailure_Click(sender As Object, e As EventArgs) Handles btnFailure.Click
+        OpenFileDialog1.Filter = "Image File (*.jpg, *.jpeg, *.gif, *.bmp, *.png) | *.jpg; *.jpeg; *.gif; *.bmp; *.png"
+        OpenFileDialog1.FileName = ""
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
+            pbSketch.Image = Image.FromFile(OpenFileDialog1.FileName)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Turns the sketch 90 degrees to the right.
+    ''' </summary>
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        pbSketch.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
+        pbSketch.Refresh()
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        pbSketch.Image = pbSketch.InitialImage
     End Sub
 End Class
