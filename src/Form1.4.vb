@@ -41,19 +41,20 @@ Partial Public Class Form1
                 PrintDialog1.AllowSomePages = True
                 PrintDialog1.AllowSelection = True
                 PrintDialog1.Document = PrintDocument1
-                ' Output goes to a file, named after the open data file.
-                PrintDocument1.PrinterSettings.PrintToFile = True
-                If Not current_file = "" Then
-                    Dim dotSlashIndex As Integer
-                    ' LastIndexOf returns -1 when there is no backslash, so the whole path is used
-                    ' as the name.
-                    dotSlashIndex = current_file.LastIndexOf("\")
-                    ' Every ".cem" in the file name is replaced by ".pdf", not only the extension.
-                    PrintDocument1.DocumentName = (current_file.Substring(dotSlashIndex + 1, current_file.Length - dotSlashIndex - 1)).Replace(".cem", ".pdf")
-                End If
-
                 ' The document is printed only when the dialog is confirmed.
+                ' The dialog sets PrintToFile from its own box, so the file output is set after it.
                 If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    ' Output goes to a file, named after the open data file.
+                    PrintDocument1.PrinterSettings.PrintToFile = True
+                    If Not current_file = "" Then
+                        Dim dotSlashIndex As Integer
+                        ' LastIndexOf returns -1 when there is no backslash, so the whole path is used
+                        ' as the name.
+                        dotSlashIndex = current_file.LastIndexOf("\")
+                        ' Every ".trx" in the file name is replaced by ".pdf", not only the extension.
+                        PrintDocument1.DocumentName = (current_file.Substring(dotSlashIndex + 1, current_file.Length - dotSlashIndex - 1)).Replace(".trx", ".pdf")
+                        PrintDocument1.PrinterSettings.PrintFileName = Path.Combine(Path.GetDirectoryName(current_file), PrintDocument1.DocumentName)
+                    End If
                     PrintDocument1.Print()
                 End If
             Catch ex As Exception

@@ -32,6 +32,9 @@ Partial Public Class Form1
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
 
+                If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then
+                    PdfSharp.Fonts.GlobalFontSettings.FontResolver = New ReportFontResolver()
+                End If
                 'Create a new PDF document
                 Dim document As PdfDocument = New PdfDocument()
                 ' The title is the full path chosen in the dialog, not just the file name.

@@ -249,4 +249,55 @@ Partial Public Class Form1
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         pbSketch.Image = pbSketch.InitialImage
     End Sub
+
+    Private Sub PrintDocument1_BeginPrint(sender As Object, e As Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        pageNo = 0
+    End Sub
+
+    ''' <summary>
+    ''' Prints the report: page 1 holds the heading, the sample and result fields, the graph and the
+    ''' first 13 rows; each later page the next 44 rows, up to numPages.
+    ''' </summary>
+    Private Sub PrintDocument1_PrintPage(sender As Object, e As Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        pageNo += 1
+        Dim font As New Font("Arial", 9)
+        Dim x As Integer = e.MarginBounds.Left
+        Dim y As Integer = e.MarginBounds.Top
+        Dim firstRow As Integer = 0
+        Dim rows As Integer = 13
+        If pageNo = 1 Then
+            Dim title As String = "Triaxial Compressive Strength of Cohesive Soil"
+            If BoxTest.SelectedItem = "Unconfined Compression" Then title = "Unconfined Compressive Strength of Cohesive Soil"
+            e.Graphics.DrawString(title, New Font("Arial", 14, FontStyle.Bold), Brushes.Black, x, y)
+            e.Graphics.DrawString(BoxTest.SelectedItem, font, Brushes.Black, x, y + 30)
+            Dim fields(,) As String = {
+                {"Boring No:", tBoringPoint.Text, "Sample Moisture, %:", tMoisture.Text},
+                {"Boring Depth, ft:", tDepth.Text, "Sample Dry Density, pcf:", tDd.Text},
+                {"Date Tested:", tDate.Value.ToShortDateString, "Height/Diameter Ratio:", tHDratio.Text},
+                {"Sample Diameter, " & unitLength & ":", tWidth.Text, "Strain Rate, %/min:", tRate.Text},
+                {"Sample Height, " & unitLength & ":", tHeight.Text, "Max. Load " & unitLoad & ":", tStability.Text},
+                {"Stress @ Failure, " & unitKforce & ":", tpStress.Text, "at Displacement, " & unitLength & ":", tFlow.Text},
+                {"Strain @ Failure, %:", tpStrain.Text, "Chamber Pressure:", TextBox1.Text},
+                {"Soil Type:", tSoil.Text, "Project:", tProjectname.Text}}
+            y += 60
+            For r As Integer = 0 To fields.GetUpperBound(0)
+                For c As Integer = 0 To 3
+                    e.Graphics.DrawString(fields(r, c), font, Brushes.Black, x + c * 170, y)
+                Next
+                y += 18
+            Next
+            e.Graphics.DrawImage(PictureBox1.Image, x, y + 10)
+            y += PictureBox1.Image.Height + 20
+        Else
+            firstRow = 13 + (pageNo - 2) * 44
+            rows = 44
+        End If
+        For r As Integer = firstRow To Math.Min(firstRow + rows, ListView1.Items.Count) - 1
+            For c As Integer = 0 To ListView1.Items(r).SubItems.Count - 1
+                e.Graphics.DrawString(ListView1.Items(r).SubItems(c).Text, font, Brushes.Black, x + c * 90, y)
+            Next
+            y += 18
+        Next
+        e.HasMorePages = pageNo < numPages
+    End Sub
 End Class

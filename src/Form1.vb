@@ -36,8 +36,10 @@ Partial Public Class Form1
     ''' </summary>
     Dim current_file As String
     Dim numPages As Integer
+    ' The page that PrintDocument1 is printing
+    Dim pageNo As Integer
     ' Page setter for Print Setup
-    Dim PrintPageSettings As System.Drawing.Printing.PageSettings
+    Dim PrintPageSettings As New System.Drawing.Printing.PageSettings()
     Dim PracticeLoad As Decimal
     Dim PracticeDispl As Decimal
     Dim PracticePore As Decimal

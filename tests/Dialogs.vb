@@ -9,7 +9,7 @@ Imports System.Reflection
 Friend Module Dialogs
 
     ''' <summary>Runs the action on the next modal dialog that opens.</summary>
-    Public Sub Answer(action As Action(Of Form))
+    Public Function Answer(action As Action(Of Form)) As Timer
         Dim t As New Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
@@ -18,23 +18,26 @@ Friend Module Dialogs
                                action(dialog)
                            End Sub
         t.Start()
-    End Sub
+        Return t
+    End Function
 
-    ''' <summary>Types the path into the next file dialog and presses Save or Open.</summary>
-    Public Sub AnswerFile(path As String)
+    ''' <summary>Types the path into the next file dialog and presses Save or Open, after the
+    ''' optional action.</summary>
+    Public Sub AnswerFile(path As String, Optional beforeClosing As Action = Nothing)
         Answer(Sub(dialog)
                    dialog.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                   If beforeClosing IsNot Nothing Then beforeClosing()
                    dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
                End Sub)
     End Sub
 
     ''' <summary>Closes the next message box; its text goes to the list.</summary>
-    Public Sub AnswerMessage(messages As List(Of String))
-        Answer(Sub(dialog)
+    Public Function AnswerMessage(messages As List(Of String)) As Timer
+        Return Answer(Sub(dialog)
                    messages.Add(CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)))
                    dialog.Close()
                End Sub)
-    End Sub
+    End Function
 
     ''' <summary>Runs the message loop for the given seconds, or until the condition holds.</summary>
     Public Sub Pump(seconds As Double, Optional until As Func(Of Boolean) = Nothing)

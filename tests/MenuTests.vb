@@ -6,7 +6,7 @@ Imports System.IO
 Public Class MenuTests
 
     ''' <summary>A test file as the program writes it: head, three rows and the results.</summary>
-    Friend Shared Function WriteTestFile(name As String) As String
+    Friend Shared Function WriteTestFile(name As String, Optional rows As Integer = 3) As String
         Dim path As String = TempFile(name)
         Dim head As String = ""
         For tag As Integer = 1 To 18
@@ -15,7 +15,9 @@ Public Class MenuTests
         File.WriteAllText(path, head.Replace("x16x,Label,", "x16x,Label,12/15/2026") &
             "Reading No, ET-sec, Force, Travel, Stress, Strain, Pore" & vbLf &
             "1, 1.0, 10, 0.05, 3.2, 1.25, n/a" & vbLf & "2, 2.0, 20, 0.10, 6.4, 2.50, n/a" & vbLf &
-            "3, 3.0, 15, 0.15, 4.8, 3.75, n/a" & vbLf & "-----------,-----------,------------" & vbLf &
+            "3, 3.0, 15, 0.15, 4.8, 3.75, n/a" & vbLf &
+            String.Concat(Enumerable.Range(4, Math.Max(0, rows - 3)).Select(Function(n) n & ", " & n & ".0, 15, 0.15, 4.8, 3.75, n/a" & vbLf)) &
+            "-----------,-----------,------------" & vbLf &
             "x31x,Peak Load,20" & vbLf & "x33x,Peak Stress,6.4" & vbLf & "x37x,Max Strain,3.75" & vbLf)
         Return path
     End Function
