@@ -47,7 +47,7 @@ Public Class CurrentVersion
             Dim aPath As New List(Of String)
 
             ' retrieve directory listing.
-            Dim ftpRequest As FtpWebRequest = Net.WebRequest.Create("ftp://www.beldatra-systems.com/GKW/")
+            Dim ftpRequest As FtpWebRequest = Net.WebRequest.Create(My.Settings1.Default.UpdateServer)
             ftpRequest.Credentials = New Net.NetworkCredential("Administrator", "<password>") 'Set the user name and password for your server.
             ' False selects active mode, where the server opens the data connection back to
             ' this client.

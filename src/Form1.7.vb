@@ -30,6 +30,59 @@ Partial Public Class Form1
         BoxCOM.SelectedItem = My.Settings1.Default.PortCOM
         BoxMotorPort.SelectedItem = My.Settings1.Default.PortMOTOR
         AddDirtyEvent(Me)
+        If Not KeyFound() Then
+            GroupBox1.Visible = False
+            GroupBoxUSBkeyDisconnected.Visible = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Asks the key library for the USB keys that are connected. No key, or an error, is False.
+    ''' </summary>
+    Private Function KeyFound() As Boolean
+        Dim numFound As Integer
+        Try
+            Dim ret As Integer = DCGetInfo(TYPE_MASK_ALL, MODEL_MASK_ALL, "", MAX_USB_DEVICES, numFound,
+                New Integer(MAX_USB_DEVICES - 1) {}, New Integer(MAX_USB_DEVICES - 1) {},
+                New Byte(MAX_USB_DEVICES * MAX_PRODCODE_LEN - 1) {}, New UInt32(MAX_USB_DEVICES - 1) {},
+                New Integer(MAX_USB_DEVICES - 1) {})
+            Return ret = 0 AndAlso numFound > 0
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The Practice box of the USB group checks and unchecks Practice, which does the rest.
+    ''' </summary>
+    Private Sub CheckDevUSB_CheckedChanged(sender As Object, e As EventArgs) Handles CheckDevUSB.CheckedChanged
+        CheckDev.Checked = CheckDevUSB.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Applies the update code that the maker sends to the USB key and says what came back.
+    ''' </summary>
+    Private Sub ActivationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ActivationToolStripMenuItem.Click
+        Dim code As String = InputBox("Enter the update code:", "Activation")
+        If code = "" Then Exit Sub
+        Dim confirmation As Integer
+        Dim extendedError As Integer
+        Dim ret As Integer = DCDoUpdateCodeString(code, confirmation, extendedError)
+        If ret = 0 Then
+            MessageBox.Show("The update code was applied. Confirmation code: " & confirmation)
+        Else
+            MessageBox.Show("The update code was refused. Return " & ret & ", extended error " & extendedError & ".")
+        End If
+    End Sub
+
+    Private Sub CheckForUpdatesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CheckForUpdatesToolStripMenuItem.Click, UpdateAvailableToolStripMenuItem.Click
+        Dim update As String = CurrentVersion.AvailableUpdate()
+        If update = "False" Then
+            MessageBox.Show("No update is available.")
+        Else
+            UpdateAvailableToolStripMenuItem.Visible = True
+            MessageBox.Show("An update is available: " & update)
+        End If
     End Sub
 
     ''' <summary>

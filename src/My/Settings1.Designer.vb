@@ -474,5 +474,17 @@ Namespace My
                 Me("DELAY_TIME") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://www.beldatra-systems.com/GKW/")>  _
+        Public Property UpdateServer() As String
+            Get
+                Return CType(Me("UpdateServer"),String)
+            End Get
+            Set
+                Me("UpdateServer") = value
+            End Set
+        End Property
     End Class
 End Namespace
