@@ -406,16 +406,23 @@ Partial Public Class Form1
     ''' of codes 500 ms apart and closes the port again. The sleep blocks the UI thread. Any
     ''' failure, including no port selected, is shown only in LabelPort.
     ''' </summary>
+    ''' <summary>
+    ''' Sets a port to 9600 baud, 8N1, on the named device.
+    ''' </summary>
+    Private Sub SetPortSettings(port As IO.Ports.SerialPort, portName As String)
+        With port
+            .PortName = portName
+            .BaudRate = 9600
+            .Parity = IO.Ports.Parity.None
+            .DataBits = 8
+            .StopBits = IO.Ports.StopBits.One
+        End With
+    End Sub
+
     Private Sub MotorUP()
         Try
             If PortMotor.IsOpen Then PortMotor.Close()
-            With PortMotor
-                .PortName = BoxMotorPort.SelectedItem
-                .BaudRate = 9600
-                .Parity = IO.Ports.Parity.None
-                .DataBits = 8
-                .StopBits = IO.Ports.StopBits.One
-            End With
+            SetPortSettings(PortMotor, BoxMotorPort.SelectedItem)
             PortMotor.Open()
             PortMotor.Write("N1" & vbCr)
             System.Threading.Thread.Sleep(500)
@@ -433,13 +440,7 @@ Partial Public Class Form1
 
         Try
             If PortMotor.IsOpen Then PortMotor.Close()
-            With PortMotor
-                .PortName = BoxMotorPort.SelectedItem
-                .BaudRate = 9600
-                .Parity = IO.Ports.Parity.None
-                .DataBits = 8
-                .StopBits = IO.Ports.StopBits.One
-            End With
+            SetPortSettings(PortMotor, BoxMotorPort.SelectedItem)
             PortMotor.Open()
             PortMotor.Write("N3" & vbCr)
             System.Threading.Thread.Sleep(500)
@@ -460,13 +461,7 @@ Partial Public Class Form1
 
         Try
             If PortMotor.IsOpen Then PortMotor.Close()
-            With PortMotor
-                .PortName = BoxMotorPort.SelectedItem
-                .BaudRate = 9600
-                .Parity = IO.Ports.Parity.None
-                .DataBits = 8
-                .StopBits = IO.Ports.StopBits.One
-            End With
+            SetPortSettings(PortMotor, BoxMotorPort.SelectedItem)
             PortMotor.Open()
             PortMotor.Write("N2" & vbCr)
             System.Threading.Thread.Sleep(500)

@@ -353,4 +353,98 @@ Partial Public Class Form1
         Next
         e.HasMorePages = pageNo < numPages
     End Sub
+
+    ''' <summary>
+    ''' Connect: opens the readout box's port (Read Port) at 9600 baud, 8N1. A port that does not
+    ''' open leaves all closed and says why in LabelPort.
+    ''' </summary>
+    Private Sub btnOpenPorts_Click(sender As Object, e As EventArgs) Handles btnOpenPorts.Click
+        Try
+            SetPortSettings(PortSerial, BoxCOM.Text)
+            PortSerial.Open()
+        Catch ex As Exception
+            LabelPort.Text = ex.Message
+            Exit Sub
+        End Try
+        portsOpen = True
+        ' Mono's SerialPort raises no DataReceived, so there a thread reads the port for it.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            Dim reader As New Threading.Thread(AddressOf ReadPortOnMono) With {.IsBackground = True}
+            reader.Start()
+        End If
+        ShowPortOpen(True)
+        ChangeBackColors(2)
+        LabelPort.Text = "Port Open"
+    End Sub
+
+    Private Sub btnClosePorts_Click(sender As Object, e As EventArgs) Handles btnClosePorts.Click
+        PortSerial.Close()
+        portsOpen = False
+        ShowPortOpen(False)
+        ChangeBackColors(1)
+        LabelPort.Text = "Port Closed"
+    End Sub
+
+    ''' <summary>
+    ''' Shows Connect or Disconnect, and enables Tare, Set File and, with MOTOR_CONTROL, the motor's
+    ''' UP and DOWN while the port is open.
+    ''' </summary>
+    Private Sub ShowPortOpen(open As Boolean)
+        btnOpenPorts.Visible = Not open
+        btnClosePorts.Visible = open
+        btnTare.Enabled = open
+        bFile.Enabled = open
+        Button11.Enabled = open AndAlso My.Settings1.Default.MOTOR_CONTROL
+        Button10.Enabled = open AndAlso My.Settings1.Default.MOTOR_CONTROL
+    End Sub
+
+    ''' <summary>
+    ''' Tare: the readout box zeroes its load.
+    ''' </summary>
+    Private Sub btnTare_Click(sender As Object, e As EventArgs) Handles btnTare.Click
+        PortSerial.Write("T" & vbCr)
+    End Sub
+
+    Private Sub PortSerial_DataReceived(sender As Object, e As IO.Ports.SerialDataReceivedEventArgs) Handles PortSerial.DataReceived
+        BeginInvoke(New Action(Of String)(AddressOf ShowReadings), PortSerial.ReadExisting())
+    End Sub
+
+    Private Sub ReadPortOnMono()
+        Dim buffer(255) As Byte
+        PortSerial.ReadTimeout = 500
+        Try
+            While PortSerial.IsOpen
+                Try
+                    Dim count As Integer = PortSerial.BaseStream.Read(buffer, 0, buffer.Length)
+                    BeginInvoke(New Action(Of String)(AddressOf ShowReadings), PortSerial.Encoding.GetString(buffer, 0, count))
+                Catch ex As TimeoutException
+                End Try
+            End While
+        Catch ex As Exception
+            ' The port or the form was closed.
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The readout box sends a line a reading, its four channels separated by commas. The channel
+    ''' that READCH1 to READCH4 name Load feeds LtNload, the one named Travel LtNdial. A partial line
+    ''' waits in RtSLoadReadHolder until its end arrives.
+    ''' </summary>
+    Private Sub ShowReadings(data As String)
+        Dim held As String = RtSLoadReadHolder.Text & data.Replace(vbCr, vbLf)
+        Dim lineEnd As Integer = held.LastIndexOf(vbLf)
+        RtSLoadReadHolder.Text = held.Substring(lineEnd + 1)
+        If lineEnd < 0 Then Exit Sub
+        Dim channels() As String = {My.Settings1.Default.READCH1, My.Settings1.Default.READCH2, My.Settings1.Default.READCH3, My.Settings1.Default.READCH4}
+        For Each reading As String In held.Substring(0, lineEnd).Split(New String() {vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Dim values() As String = reading.Split(","c)
+            For channel As Integer = 0 To Math.Min(values.Length, channels.Length) - 1
+                If channels(channel) = "Load" Then
+                    LtNload.Text = values(channel).Trim()
+                ElseIf channels(channel) = "Travel" Then
+                    LtNdial.Text = values(channel).Trim()
+                End If
+            Next
+        Next
+    End Sub
 End Class

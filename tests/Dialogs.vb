@@ -48,6 +48,38 @@ Friend Module Dialogs
         End While
     End Sub
 
+    Private ReadOnly work As New Concurrent.BlockingCollection(Of Action)
+
+    ''' <summary>
+    ''' Runs a test's body on the one thread that all tests share. Mono's X11 driver wakes the
+    ''' thread that started it for each BeginInvoke, so that thread has to be the one that pumps.
+    ''' </summary>
+    Public Sub OnUiThread(body As Action)
+        Static ui As Threading.Thread
+        If ui Is Nothing Then
+            ui = New Threading.Thread(Sub()
+                                          For Each item As Action In work.GetConsumingEnumerable()
+                                              item()
+                                          Next
+                                      End Sub) With {.IsBackground = True}
+            ui.SetApartmentState(Threading.ApartmentState.STA)
+            ui.Start()
+        End If
+        Dim failure As Exception = Nothing
+        Using done As New Threading.ManualResetEventSlim()
+            work.Add(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         End Try
+                         done.Set()
+                     End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
     ''' <summary>A shown Form1 on default settings, with the popup keyboard off.</summary>
     Public Function NewForm1() As PRINERIA.Form1
         Global.PRINERIA.My.Settings1.Default.Reset()

@@ -9,19 +9,22 @@ Public Class KeyTests
 
     <Fact>
     Public Sub WithoutAKeyTheUsbGroupShowsAndItsPracticeRunsATest()
-        Dim f As PRINERIA.Form1 = NewForm1()
-        Assert.True(f.GroupBoxUSBkeyDisconnected.Visible)
-        Assert.False(f.GroupBox1.Visible)
-        f.CheckDevUSB.Checked = True
-        Assert.True(f.CheckDev.Checked)
-        f.TextBox3.Text = "1"
-        AnswerFile(TempFile("usb.trx"))
-        f.bFile.PerformClick()
-        f.ButtonStart.PerformClick()
-        Pump(5, Function() f.ListView1.Items.Count > 0)
-        Assert.NotEqual(0, f.ListView1.Items.Count)
-        f.ButtonStop.PerformClick()
-        f.Close()
+        OnUiThread(
+            Sub()
+                Dim f As PRINERIA.Form1 = NewForm1()
+                Assert.True(f.GroupBoxUSBkeyDisconnected.Visible)
+                Assert.False(f.GroupBox1.Visible)
+                f.CheckDevUSB.Checked = True
+                Assert.True(f.CheckDev.Checked)
+                f.TextBox3.Text = "1"
+                AnswerFile(TempFile("usb.trx"))
+                f.bFile.PerformClick()
+                f.ButtonStart.PerformClick()
+                Pump(5, Function() f.ListView1.Items.Count > 0)
+                Assert.NotEqual(0, f.ListView1.Items.Count)
+                f.ButtonStop.PerformClick()
+                f.Close()
+            End Sub)
     End Sub
 
     ''' <summary>Types the entry into the activation's input box and presses OK; the message that
@@ -38,45 +41,51 @@ Public Class KeyTests
 
     <Fact>
     Public Sub ActivationSaysTheCodeWasRefusedAndAnEmptyEntryDoesNothing()
-        Dim f As PRINERIA.Form1 = NewForm1()
-        Dim messages As New List(Of String)
-        AnswerInput("ABCD-1234", messages)
-        f.ActivationToolStripMenuItem.PerformClick()
-        Pump(1, Function() messages.Count > 0)
-        Assert.Equal({"The update code was refused. Return 1, extended error 0."}, messages)
+        OnUiThread(
+            Sub()
+                Dim f As PRINERIA.Form1 = NewForm1()
+                Dim messages As New List(Of String)
+                AnswerInput("ABCD-1234", messages)
+                f.ActivationToolStripMenuItem.PerformClick()
+                Pump(1, Function() messages.Count > 0)
+                Assert.Equal({"The update code was refused. Return 1, extended error 0."}, messages)
 
-        messages.Clear()
-        Dim messageTimer As List(Of Timer) = AnswerInput("", messages)
-        f.ActivationToolStripMenuItem.PerformClick()
-        Pump(1)
-        messageTimer.Single().Stop()
-        Assert.Empty(messages)
-        f.Close()
+                messages.Clear()
+                Dim messageTimer As List(Of Timer) = AnswerInput("", messages)
+                f.ActivationToolStripMenuItem.PerformClick()
+                Pump(1)
+                messageTimer.Single().Stop()
+                Assert.Empty(messages)
+                f.Close()
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub CheckForUpdatesNamesTheHigherVersion()
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "prineria-updates")
-        Directory.CreateDirectory(Path.Combine(folder, "GKW"))
-        File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.0.0.msi"), "")
-        File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.2.0.msi"), "")
-        Dim server As Process = Process.Start("/usr/bin/python3", """" & Path.Combine(Stubs, "updateserver.py") & """ """ & folder & """ 2121")
-        Try
-            Threading.Thread.Sleep(1500)
-            Dim f As PRINERIA.Form1 = NewForm1()
-            Global.PRINERIA.My.Settings1.Default.UpdateServer = "ftp://127.0.0.1:2121/GKW/"
-            Dim messages As New List(Of String)
-            AnswerMessage(messages)
-            f.CheckForUpdatesToolStripMenuItem.PerformClick()
-            Assert.True(f.UpdateAvailableToolStripMenuItem.Visible)
+        OnUiThread(
+            Sub()
+                Dim folder As String = Path.Combine(Path.GetTempPath(), "prineria-updates")
+                Directory.CreateDirectory(Path.Combine(folder, "GKW"))
+                File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.0.0.msi"), "")
+                File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.2.0.msi"), "")
+                Dim server As Process = Process.Start("/usr/bin/python3", """" & Path.Combine(Stubs, "updateserver.py") & """ """ & folder & """ 2121")
+                Try
+                    Threading.Thread.Sleep(1500)
+                    Dim f As PRINERIA.Form1 = NewForm1()
+                    Global.PRINERIA.My.Settings1.Default.UpdateServer = "ftp://127.0.0.1:2121/GKW/"
+                    Dim messages As New List(Of String)
+                    AnswerMessage(messages)
+                    f.CheckForUpdatesToolStripMenuItem.PerformClick()
+                    Assert.True(f.UpdateAvailableToolStripMenuItem.Visible)
 
-            File.Delete(Path.Combine(folder, "GKW", "GC-PRINERIA-1.2.0.msi"))
-            AnswerMessage(messages)
-            f.UpdateAvailableToolStripMenuItem.PerformClick()
-            Assert.Equal({"An update is available: GC-PRINERIA-1.2.0.msi", "No update is available."}, messages)
-            f.Close()
-        Finally
-            server.Kill()
-        End Try
+                    File.Delete(Path.Combine(folder, "GKW", "GC-PRINERIA-1.2.0.msi"))
+                    AnswerMessage(messages)
+                    f.UpdateAvailableToolStripMenuItem.PerformClick()
+                    Assert.Equal({"An update is available: GC-PRINERIA-1.2.0.msi", "No update is available."}, messages)
+                    f.Close()
+                Finally
+                    server.Kill()
+                End Try
+            End Sub)
     End Sub
 End Class

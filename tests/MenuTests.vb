@@ -24,81 +24,93 @@ Public Class MenuTests
 
     <Fact>
     Public Sub PopupKeyboardTakesANumberAndKeepsTheOldTextForALetter()
-        Dim f As PRINERIA.Form1 = NewForm1()
-        Global.PRINERIA.My.Settings1.Default.Keyboards = True
-        Answer(Sub(dialog)
-                   Dim k As PRINERIA.tsKeyboard = dialog
-                   k.buClear.PerformClick()
-                   k.Button3.PerformClick()
-                   k.buDecimal.PerformClick()
-                   k.Button5.PerformClick()
-                   k.buAccept.PerformClick()
-               End Sub)
-        f.tWidth.Select()
-        Assert.Equal("3.5", f.tWidth.Text)
+        OnUiThread(
+            Sub()
+                Dim f As PRINERIA.Form1 = NewForm1()
+                Global.PRINERIA.My.Settings1.Default.Keyboards = True
+                Answer(Sub(dialog)
+                           Dim k As PRINERIA.tsKeyboard = dialog
+                           k.buClear.PerformClick()
+                           k.Button3.PerformClick()
+                           k.buDecimal.PerformClick()
+                           k.Button5.PerformClick()
+                           k.buAccept.PerformClick()
+                       End Sub)
+                f.tWidth.Select()
+                Assert.Equal("3.5", f.tWidth.Text)
 
-        Answer(Sub(dialog)
-                   Dim k As PRINERIA.tsKeyboard = dialog
-                   k.ButtonA.PerformClick()
-                   k.buTab.PerformClick()
-               End Sub)
-        f.tHeight.Select()
-        Assert.Equal("5.7", f.tHeight.Text)
-        f.Close()
+                Answer(Sub(dialog)
+                           Dim k As PRINERIA.tsKeyboard = dialog
+                           k.ButtonA.PerformClick()
+                           k.buTab.PerformClick()
+                       End Sub)
+                f.tHeight.Select()
+                Assert.Equal("5.7", f.tHeight.Text)
+                f.Close()
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub SaveAndSaveAsKeepTheRowsAndNewClearsTheForm()
-        Dim path As String = WriteTestFile("save.trx")
-        Dim f As PRINERIA.Form1 = NewForm1()
-        AnswerFile(path)
-        f.OpenToolStripMenuItem.PerformClick()
-        f.tSoil.Text = "Clay"
-        Dim messages As New List(Of String)
-        AnswerMessage(messages)
-        f.SaveToolStripMenuItem.PerformClick()
-        Assert.Equal({"Data saved to file: " & path}, messages)
+        OnUiThread(
+            Sub()
+                Dim path As String = WriteTestFile("save.trx")
+                Dim f As PRINERIA.Form1 = NewForm1()
+                AnswerFile(path)
+                f.OpenToolStripMenuItem.PerformClick()
+                f.tSoil.Text = "Clay"
+                Dim messages As New List(Of String)
+                AnswerMessage(messages)
+                f.SaveToolStripMenuItem.PerformClick()
+                Assert.Equal({"Data saved to file: " & path}, messages)
 
-        Dim copy As String = TempFile("saveas.trx")
-        AnswerFile(copy)
-        f.SaveAsToolStripMenuItem.PerformClick()
-        Assert.Equal(copy, f.lFile.Text)
-        For Each saved As String In {path, copy}
-            Dim text As String = File.ReadAllText(saved)
-            Assert.Contains("x8x,Soil Type,Clay", text)
-            Assert.Contains("3, 3.0, 15, 0.15, 4.8, 3.75, n/a", text)
-            Assert.Contains("x31x,Peak Load,20", text)
-        Next
+                Dim copy As String = TempFile("saveas.trx")
+                AnswerFile(copy)
+                f.SaveAsToolStripMenuItem.PerformClick()
+                Assert.Equal(copy, f.lFile.Text)
+                For Each saved As String In {path, copy}
+                    Dim text As String = File.ReadAllText(saved)
+                    Assert.Contains("x8x,Soil Type,Clay", text)
+                    Assert.Contains("3, 3.0, 15, 0.15, 4.8, 3.75, n/a", text)
+                    Assert.Contains("x31x,Peak Load,20", text)
+                Next
 
-        f.NewToolStripMenuItem.PerformClick()
-        Assert.Equal(0, f.ListView1.Items.Count)
-        Assert.Equal("", f.tSoil.Text)
-        f.Close()
+                f.NewToolStripMenuItem.PerformClick()
+                Assert.Equal(0, f.ListView1.Items.Count)
+                Assert.Equal("", f.tSoil.Text)
+                f.Close()
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub SettingsAppliesTheUnitsAndTheMotorPanel()
-        Dim f As PRINERIA.Form1 = NewForm1()
-        Answer(Sub(dialog)
-                   Dim settings As PRINERIA.diaSettings = dialog
-                   settings.rbMetric.Checked = True
-                   settings.CheckBoxMotor.Checked = False
-                   settings.OK_Button.PerformClick()
-               End Sub)
-        f.SettingsToolStripMenuItem.PerformClick()
-        Assert.Equal("SAMPLE Diameter, mm:", f.Label11.Text)
-        Assert.False(f.pMotorRetrofit.Visible)
-        f.Close()
+        OnUiThread(
+            Sub()
+                Dim f As PRINERIA.Form1 = NewForm1()
+                Answer(Sub(dialog)
+                           Dim settings As PRINERIA.diaSettings = dialog
+                           settings.rbMetric.Checked = True
+                           settings.CheckBoxMotor.Checked = False
+                           settings.OK_Button.PerformClick()
+                       End Sub)
+                f.SettingsToolStripMenuItem.PerformClick()
+                Assert.Equal("SAMPLE Diameter, mm:", f.Label11.Text)
+                Assert.False(f.pMotorRetrofit.Visible)
+                f.Close()
+            End Sub)
     End Sub
 
     <Fact>
     Public Sub HelpShowsTheAboutBoxAndExitClosesTheProgram()
-        Dim f As PRINERIA.Form1 = NewForm1()
-        f.HelpToolStripMenuItem1.PerformClick()
-        Dim about As Form = Application.OpenForms.OfType(Of PRINERIA.frmAbout)().Single()
-        Assert.Contains("Version 1.0.0.0", about.Controls(0).Text)
-        about.Close()
-        f.ExitToolStripMenuItem.PerformClick()
-        Assert.True(f.IsDisposed)
+        OnUiThread(
+            Sub()
+                Dim f As PRINERIA.Form1 = NewForm1()
+                f.HelpToolStripMenuItem1.PerformClick()
+                Dim about As Form = Application.OpenForms.OfType(Of PRINERIA.frmAbout)().Single()
+                Assert.Contains("Version 1.0.0.0", about.Controls(0).Text)
+                about.Close()
+                f.ExitToolStripMenuItem.PerformClick()
+                Assert.True(f.IsDisposed)
+            End Sub)
     End Sub
 End Class
