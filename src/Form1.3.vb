@@ -312,7 +312,7 @@ Partial Public Class Form1
         ListView1.Columns.Add("Strain, %", 55, HorizontalAlignment.Center)
         Dim POREPRESS As String = "Pore P"
         ' The pore column header follows the saved TEST setting, not the x12x test type
-        ' read from this file.
+        ' of an opened file.
         If My.Settings1.Default.TEST = "UU Unconsolidated Undrained" Then
             POREPRESS = "Conf Pr"
         End If

@@ -12,6 +12,10 @@ Public Class ReportTests
         Next
     End Sub
 
+    Private Function Run(command As String, arguments As String) As String
+        Return Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+    End Function
+
     Private Function OpenSixtyRows() As PRINERIA.Form1
         Dim f As PRINERIA.Form1 = NewForm1()
         AnswerFile(MenuTests.WriteTestFile("report.trx", 60))
@@ -56,10 +60,16 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub ExportToPdfWritesTheFieldsAndTheCurve()
+    Public Sub ExportToPdfWritesTheFieldsTheCurveTheLogoAndTheSketch()
         OnUiThread(
             Sub()
                 Dim f As PRINERIA.Form1 = OpenSixtyRows()
+                Global.PRINERIA.My.Settings1.Default.CompanyName = "Lab of Soils"
+                Using logo As New Bitmap(8, 8), bytes As New MemoryStream()
+                    logo.Save(bytes, Imaging.ImageFormat.Png)
+                    Global.PRINERIA.My.Settings1.Default.COMPANY_LOGO = Convert.ToBase64String(bytes.ToArray())
+                End Using
+                f.CheckBox1.Checked = True
                 Dim pdf As String = TempFile("export.pdf")
                 ' Where the machine has no PDF viewer, opening the saved file ends in a message.
                 Dim viewer As Timer = Nothing
@@ -67,10 +77,13 @@ Public Class ReportTests
                 f.ExportToPDFToolStripMenuItem.PerformClick()
                 Pump(1)
                 viewer.Stop()
-                Dim text As String = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+                Dim text As String = Run("pdftotext", "-layout """ & pdf & """ -")
                 Assert.Contains("Triaxial Compressive Strength of Cohesive Soil", text)
                 Assert.Contains("Silty Clay", text)
                 Assert.Contains("Stress, psi", text)
+                Assert.Contains("Lab of Soils", text)
+                ' Two images: the logo and the sketch.
+                Assert.Equal(2, Run("pdfimages", "-list """ & pdf & """").Split(ControlChars.Lf).Count(Function(line) line.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries).ElementAtOrDefault(2) = "image"))
                 f.Close()
             End Sub)
     End Sub
