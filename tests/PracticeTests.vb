@@ -78,6 +78,28 @@ Public Class PracticeTests
     End Sub
 
     <Fact>
+    Public Sub StartDelayCountsDownBeforeTheTestStarts()
+        OnUiThread(
+            Sub()
+                Dim f As PRINERIA.Form1 = NewForm1()
+                f.cDelay.Checked = True
+                f.tDelay.Text = "2"
+                f.CheckDev.Checked = True
+                f.TextBox3.Text = "1"
+                AnswerFile(TempFile("delay.trx"))
+                f.bFile.PerformClick()
+                f.ButtonStart.PerformClick()
+                Assert.Equal("Test starts in 2 s", f.LabelMessageBox.Text)
+                Pump(1.5)
+                Assert.Equal(0, f.ListView1.Items.Count)
+                Pump(3, Function() f.ListView1.Items.Count > 0)
+                Assert.Equal(1, f.ListView1.Items.Count)
+                f.ButtonStop.PerformClick()
+                f.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub StartTestWithTheHeightEmptyShowsTheMessage()
         OnUiThread(
             Sub()
