@@ -55,6 +55,8 @@ Partial Public Class Form1
                         PrintDocument1.DocumentName = (current_file.Substring(dotSlashIndex + 1, current_file.Length - dotSlashIndex - 1)).Replace(".trx", ".pdf")
                         PrintDocument1.PrinterSettings.PrintFileName = Path.Combine(Path.GetDirectoryName(current_file), PrintDocument1.DocumentName)
                     End If
+                    ' The file is named here, so no status dialog asks for its name again.
+                    PrintDocument1.PrintController = New Printing.StandardPrintController()
                     PrintDocument1.Print()
                 End If
             Catch ex As Exception

@@ -5,13 +5,6 @@ Imports System.IO
 ''' </summary>
 Public Class ReportTests
 
-    ''' <summary>Mono leaves its hidden printing status dialog open after a print; it goes.</summary>
-    Private Sub CloseStatusDialogs()
-        For Each status As Form In Application.OpenForms.Cast(Of Form).Where(Function(d) d.GetType().Name = "PrintingDialog").ToArray()
-            status.Dispose()
-        Next
-    End Sub
-
     Private Function Run(command As String, arguments As String) As String
         Return Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
     End Function
@@ -47,11 +40,7 @@ Public Class ReportTests
             Sub()
                 Dim f As PRINERIA.Form1 = OpenSixtyRows()
                 Dim report As String = TempFile("report.pdf")
-                ' Mono asks where the file goes; the test names it after the data file.
-                Answer(Sub(dialog)
-                           AnswerFile(report)
-                           dialog.AcceptButton.PerformClick()
-                       End Sub)
+                Answer(Sub(dialog) dialog.AcceptButton.PerformClick())
                 f.PrintToolStripMenuItem.PerformClick()
                 Pump(10, Function() File.Exists(report))
                 Assert.True(New FileInfo(report).Length > 1000)
