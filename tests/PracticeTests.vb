@@ -5,9 +5,12 @@ Imports System.IO
 ''' </summary>
 Public Class PracticeTests
 
-    ''' <summary>Practice, sample fields, Set File and Start Test, with the record timer at 1 s.</summary>
-    Private Function StartPractice(path As String) As PRINERIA.Form1
+    ''' <summary>Practice, sample fields, Set File and Start Test, with the record timer at 1 s and
+    ''' the optional start delay.</summary>
+    Private Function StartPractice(path As String, Optional delay As String = "") As PRINERIA.Form1
         Dim f As PRINERIA.Form1 = NewForm1()
+        f.cDelay.Checked = delay <> ""
+        f.tDelay.Text = delay
         f.CheckDev.Checked = True
         f.tProject.Text = "P1"
         f.tBoringPoint.Text = "B1"
@@ -81,14 +84,7 @@ Public Class PracticeTests
     Public Sub StartDelayCountsDownBeforeTheTestStarts()
         OnUiThread(
             Sub()
-                Dim f As PRINERIA.Form1 = NewForm1()
-                f.cDelay.Checked = True
-                f.tDelay.Text = "2"
-                f.CheckDev.Checked = True
-                f.TextBox3.Text = "1"
-                AnswerFile(TempFile("delay.trx"))
-                f.bFile.PerformClick()
-                f.ButtonStart.PerformClick()
+                Dim f As PRINERIA.Form1 = StartPractice(TempFile("delay.trx"), "2")
                 Assert.Equal("Test starts in 2 s", f.LabelMessageBox.Text)
                 Pump(1.5)
                 Assert.Equal(0, f.ListView1.Items.Count)
