@@ -79,7 +79,6 @@ Public Class CurrentVersion
                         ' ProductVersion is Major.Minor.Build.Revision
 
                         Dim sfileVersion As String = sFN
-                        sVersion = sfileVersion
                         sBuild = sProductVersion
 
                         StartIndex = sBuild.IndexOf(".")
@@ -95,13 +94,16 @@ Public Class CurrentVersion
                         If iMajor >= Major Then
                             If iMajor > Major Then
                                 oFound = True
+                                sVersion = sfileVersion
                             Else
                                 If iMinor >= Minor Then
                                     If iMinor > Minor Then
                                         oFound = True
+                                        sVersion = sfileVersion
                                     Else
                                         If iBuild >= Build AndAlso iBuild > Build Then
                                             oFound = True
+                                            sVersion = sfileVersion
                                         End If
                                     End If
                                 End If

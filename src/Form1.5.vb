@@ -117,7 +117,7 @@ Partial Public Class Form1
         actualPeakLoad = 0
         actualPeaket = 0
         peakreached = False
-        fileHasSketchImage = False
+        CheckBox1.Checked = False
 
         btnOpenPorts.Visible = True
         btnClosePorts.Visible = False

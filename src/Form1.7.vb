@@ -301,6 +301,7 @@ Partial Public Class Form1
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         pbSketch.Image = pbSketch.InitialImage
+        CheckBox1.Checked = False
     End Sub
 
     Private Sub PrintDocument1_BeginPrint(sender As Object, e As Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint

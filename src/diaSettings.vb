@@ -164,8 +164,8 @@ Public Class diaSettings
     End Sub
 
     ''' <summary>
-    ''' The popup replaces the text only when it closes with OK. The Keyboards setting is read on
-    ''' each click, so toggling the checkbox takes effect at once.
+    ''' The popup replaces the text when it closes with OK or ENTER-TAB. The Keyboards setting is
+    ''' read on each click, so toggling the checkbox takes effect at once.
     ''' </summary>
     Private Sub DEVICE_TYPETextBox_Click(sender As Object, e As EventArgs) Handles DEVICE_TYPETextBox.Click
         If My.Settings1.Default.Keyboards Then
@@ -176,7 +176,7 @@ Public Class diaSettings
             frmKeyboard.exValue = DEVICE_TYPETextBox.Text
             ' Equipment names are entered without forced capitals, unlike the company fields.
             frmKeyboard.CAPS = False
-            If frmKeyboard.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            If frmKeyboard.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
                 strInput = frmKeyboard.Data
                 DEVICE_TYPETextBox.Text = strInput
             End If
@@ -191,7 +191,7 @@ Public Class diaSettings
             frmKeyboard.Title = "COMPANY NAME"
             frmKeyboard.exValue = TextBox1.Text
             frmKeyboard.CAPS = True
-            If frmKeyboard.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            If frmKeyboard.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
                 strInput = frmKeyboard.Data
                 TextBox1.Text = strInput
             End If
@@ -206,7 +206,7 @@ Public Class diaSettings
             frmKeyboard.Title = "COMPANY ADDRESS"
             frmKeyboard.exValue = TextBox2.Text
             frmKeyboard.CAPS = True
-            If frmKeyboard.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            If frmKeyboard.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
                 strInput = frmKeyboard.Data
                 TextBox2.Text = strInput
             End If
@@ -221,7 +221,7 @@ Public Class diaSettings
             frmKeyboard.Title = "COMPANY CITY, STATE ZIP"
             frmKeyboard.exValue = TextBox3.Text
             frmKeyboard.CAPS = True
-            If frmKeyboard.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            If frmKeyboard.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
                 strInput = frmKeyboard.Data
                 TextBox3.Text = strInput
             End If

@@ -65,6 +65,7 @@ Public Class KeyTests
         OnUiThread(
             Sub()
                 Dim folder As String = Path.Combine(Path.GetTempPath(), "prineria-updates")
+                If Directory.Exists(folder) Then Directory.Delete(folder, True)
                 Directory.CreateDirectory(Path.Combine(folder, "GKW"))
                 File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.0.0.msi"), "")
                 File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.2.0.msi"), "")
@@ -81,7 +82,13 @@ Public Class KeyTests
                     File.Delete(Path.Combine(folder, "GKW", "GC-PRINERIA-1.2.0.msi"))
                     AnswerMessage(messages)
                     f.UpdateAvailableToolStripMenuItem.PerformClick()
-                    Assert.Equal({"An update is available: GC-PRINERIA-1.2.0.msi", "No update is available."}, messages)
+
+                    ' Listed after the higher 1.0.1, 1.00.0 is the running version again.
+                    File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.0.1.msi"), "")
+                    File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.00.0.msi"), "")
+                    AnswerMessage(messages)
+                    f.CheckForUpdatesToolStripMenuItem.PerformClick()
+                    Assert.Equal({"An update is available: GC-PRINERIA-1.2.0.msi", "No update is available.", "An update is available: GC-PRINERIA-1.0.1.msi"}, messages)
                     f.Close()
                 Finally
                     server.Kill()

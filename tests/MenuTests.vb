@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 
 ''' <summary>
 ''' The popup keyboard, the File, Utilities and Help menus.
@@ -87,15 +88,27 @@ Public Class MenuTests
         OnUiThread(
             Sub()
                 Dim f As PRINERIA.Form1 = NewForm1()
+                Global.PRINERIA.My.Settings1.Default.Keyboards = True
                 Answer(Sub(dialog)
                            Dim settings As PRINERIA.diaSettings = dialog
                            settings.rbMetric.Checked = True
                            settings.CheckBoxMotor.Checked = False
+                           ' The company name typed on the popup keyboard, closed with ENTER-TAB.
+                           Answer(Sub(keyboard)
+                                      Dim k As PRINERIA.tsKeyboard = keyboard
+                                      k.buClear.PerformClick()
+                                      k.ButtonL.PerformClick()
+                                      k.ButtonA.PerformClick()
+                                      k.ButtonB.PerformClick()
+                                      k.buTab.PerformClick()
+                                  End Sub)
+                           GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(settings.TextBox1, {EventArgs.Empty})
                            settings.OK_Button.PerformClick()
                        End Sub)
                 f.SettingsToolStripMenuItem.PerformClick()
                 Assert.Equal("SAMPLE Diameter, mm:", f.Label11.Text)
                 Assert.False(f.pMotorRetrofit.Visible)
+                Assert.Equal("LAB", Global.PRINERIA.My.Settings1.Default.CompanyName)
                 f.Close()
             End Sub)
     End Sub

@@ -38,7 +38,6 @@ Public Class SerialTests
                     f.BoxMotorPort.SelectedItem = "/dev/ttyUSB91"
                     f.btnOpenPorts.PerformClick()
                     Assert.Equal("Port Open", f.LabelPort.Text)
-                    IO.File.WriteAllText("/tmp/forms.txt", String.Join(";", Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType().Name & ":" & x.Visible & ":" & x.Modal)))
                     Pump(3, Function() Val(f.LtNload.Text) > 20)
                     Dim travel As Double = Val(f.LtNdial.Text)
                     Assert.True(Val(f.LtNload.Text) > 20)
@@ -51,7 +50,7 @@ Public Class SerialTests
                     f.Button11.PerformClick()
                     f.Button12.PerformClick()
                     f.Button10.PerformClick()
-                    Pump(2, Function() motorSaid.Count >= 8)
+                    Pump(2, Function() motorSaid.Count >= 7)
                     Assert.Equal({"N1", "F1", "N3", "F3", "N2", "F2"}, motorSaid.Skip(1).Take(6))
 
                     f.tWidth.Text = "2"

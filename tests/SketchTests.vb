@@ -28,6 +28,8 @@ Public Class SketchTests
                 f.Button1.PerformClick()
                 AnswerMessage(messages)
                 f.SaveToolStripMenuItem.PerformClick()
+                f.NewToolStripMenuItem.PerformClick()
+                Assert.False(f.CheckBox1.Checked OrElse f.pbSketch.Visible OrElse f.Button1.Visible OrElse f.Button2.Visible)
 
                 Dim g As PRINERIA.Form1 = NewForm1()
                 AnswerFile(path)
@@ -43,12 +45,14 @@ Public Class SketchTests
                 g.SaveToolStripMenuItem.PerformClick()
                 Assert.DoesNotContain(File.ReadAllLines(plain), Function(line) line.Length > 10 AndAlso Not line.Contains(","))
 
-                f.Button2.PerformClick()
-                Assert.Same(f.pbSketch.InitialImage, f.pbSketch.Image)
-                f.CheckBox1.Checked = False
-                Assert.False(f.pbSketch.Visible)
+                ' A deleted sketch leaves the test without one.
+                AnswerFile(path)
+                g.OpenToolStripMenuItem.PerformClick()
+                g.Button2.PerformClick()
+                Assert.Same(g.pbSketch.InitialImage, g.pbSketch.Image)
+                Assert.False(g.CheckBox1.Checked OrElse g.pbSketch.Visible)
                 AnswerMessage(messages)
-                f.SaveToolStripMenuItem.PerformClick()
+                g.SaveToolStripMenuItem.PerformClick()
                 Assert.DoesNotContain(File.ReadAllLines(path), Function(line) line.Length > 10 AndAlso Not line.Contains(","))
                 f.Close()
                 g.Close()
