@@ -53,7 +53,8 @@ Partial Public Class Form1
                         dotSlashIndex = current_file.LastIndexOf("\")
                         ' Every ".trx" in the file name is replaced by ".pdf", not only the extension.
                         PrintDocument1.DocumentName = (current_file.Substring(dotSlashIndex + 1, current_file.Length - dotSlashIndex - 1)).Replace(".trx", ".pdf")
-                        PrintDocument1.PrinterSettings.PrintFileName = Path.Combine(Path.GetDirectoryName(current_file), PrintDocument1.DocumentName)
+                        ' The printer's output is PostScript, so the file is named .ps for it.
+                        PrintDocument1.PrinterSettings.PrintFileName = Path.ChangeExtension(current_file, ".ps")
                     End If
                     ' The file is named here, so no status dialog asks for its name again.
                     PrintDocument1.PrintController = New Printing.StandardPrintController()

@@ -319,11 +319,18 @@ Partial Public Class Form1
         Dim y As Integer = e.MarginBounds.Top
         Dim firstRow As Integer = 0
         Dim rows As Integer = 13
+        ' Mono places a printer's text in points, where the page unit is 1/100 inch, so the
+        ' printed page is laid out in points (k to each position); the preview keeps its unit.
+        Dim k As Single = 1
+        If Not PrintDocument1.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            k = 0.72F
+        End If
         If pageNo = 1 Then
             Dim title As String = "Triaxial Compressive Strength of Cohesive Soil"
             If BoxTest.SelectedItem = "Unconfined Compression" Then title = "Unconfined Compressive Strength of Cohesive Soil"
-            e.Graphics.DrawString(title, New Font("Arial", 14, FontStyle.Bold), Brushes.Black, x, y)
-            e.Graphics.DrawString(BoxTest.SelectedItem, font, Brushes.Black, x, y + 30)
+            e.Graphics.DrawString(title, New Font("Arial", 14, FontStyle.Bold), Brushes.Black, x * k, y * k)
+            e.Graphics.DrawString(BoxTest.SelectedItem, font, Brushes.Black, x * k, (y + 30) * k)
             Dim fields(,) As String = {
                 {"Boring No:", tBoringPoint.Text, "Sample Moisture, %:", tMoisture.Text},
                 {"Boring Depth, ft:", tDepth.Text, "Sample Dry Density, pcf:", tDd.Text},
@@ -336,11 +343,11 @@ Partial Public Class Form1
             y += 60
             For r As Integer = 0 To fields.GetUpperBound(0)
                 For c As Integer = 0 To 3
-                    e.Graphics.DrawString(fields(r, c), font, Brushes.Black, x + c * 170, y)
+                    e.Graphics.DrawString(fields(r, c), font, Brushes.Black, (x + c * 170) * k, y * k)
                 Next
                 y += 18
             Next
-            e.Graphics.DrawImage(PictureBox1.Image, x, y + 10)
+            e.Graphics.DrawImage(PictureBox1.Image, x * k, (y + 10) * k, PictureBox1.Image.Width * k, PictureBox1.Image.Height * k)
             y += PictureBox1.Image.Height + 20
         Else
             firstRow = 13 + (pageNo - 2) * 44
@@ -348,7 +355,7 @@ Partial Public Class Form1
         End If
         For r As Integer = firstRow To Math.Min(firstRow + rows, ListView1.Items.Count) - 1
             For c As Integer = 0 To ListView1.Items(r).SubItems.Count - 1
-                e.Graphics.DrawString(ListView1.Items(r).SubItems(c).Text, font, Brushes.Black, x + c * 90, y)
+                e.Graphics.DrawString(ListView1.Items(r).SubItems(c).Text, font, Brushes.Black, (x + c * 90) * k, y * k)
             Next
             y += 18
         Next

@@ -39,11 +39,15 @@ Public Class ReportTests
         OnUiThread(
             Sub()
                 Dim f As PRINERIA.Form1 = OpenSixtyRows()
-                Dim report As String = TempFile("report.pdf")
+                f.tMoisture.Text = "18.5"
+                Dim report As String = TempFile("report.ps")
                 Answer(Sub(dialog) dialog.AcceptButton.PerformClick())
                 f.PrintToolStripMenuItem.PerformClick()
-                Pump(10, Function() File.Exists(report))
-                Assert.True(New FileInfo(report).Length > 1000)
+                ' The printer's PostScript, as text: the fourth field column and the seventh table
+                ' column lie on the page.
+                Dim text As String = Run("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & report & """")
+                Assert.Contains("18.5", text)
+                Assert.Contains("n/a", text)
                 f.Close()
             End Sub)
     End Sub
