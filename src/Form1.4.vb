@@ -59,6 +59,8 @@ Partial Public Class Form1
                     ' The file is named here, so no status dialog asks for its name again.
                     PrintDocument1.PrintController = New Printing.StandardPrintController()
                     PrintDocument1.Print()
+                    ' The file output is for this print only, or a later preview asks for a file.
+                    PrintDocument1.PrinterSettings.PrintToFile = False
                 End If
             Catch ex As Exception
                 MessageBox.Show(ex.Message)

@@ -48,6 +48,20 @@ Public Class ReportTests
                 Dim text As String = Run("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=txtwrite -sOutputFile=- """ & report & """")
                 Assert.Contains("18.5", text)
                 Assert.Contains("n/a", text)
+
+                ' A preview after the print draws its pages without asking for a file.
+                Dim pages As Integer = 0
+                AddHandler f.PrintDocument1.PrintPage, Sub(sender, e) pages += 1
+                Dim closer As New Timer With {.Interval = 1000}
+                AddHandler closer.Tick, Sub()
+                                            For Each open As Form In Application.OpenForms.Cast(Of Form).Where(Function(form) form.Modal).Reverse().ToList()
+                                                open.Close()
+                                            Next
+                                        End Sub
+                closer.Start()
+                f.PrintPreviewToolStripMenuItem.PerformClick()
+                closer.Stop()
+                Assert.Equal(3, pages)
                 f.Close()
             End Sub)
     End Sub
