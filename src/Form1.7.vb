@@ -319,8 +319,9 @@ Partial Public Class Form1
         Dim y As Integer = e.MarginBounds.Top
         Dim firstRow As Integer = 0
         Dim rows As Integer = 13
-        ' Mono places a printer's text in points, where the page unit is 1/100 inch, so the
-        ' printed page is laid out in points (k to each position); the preview keeps its unit.
+        ' Mono places a printer's text in points where the page unit is 1/100 inch, so the
+        ' printer's page is laid out in points: k turns each 1/100 inch into points. The preview
+        ' keeps its unit.
         Dim k As Single = 1
         If Not PrintDocument1.PrintController.IsPreview Then
             e.Graphics.PageUnit = GraphicsUnit.Point
