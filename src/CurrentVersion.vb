@@ -90,7 +90,8 @@ Public Class CurrentVersion
                         Dim iBuild As Integer = Convert.ToInt32(sBuild.Substring(LastIndex + 1, sBuild.Length - LastIndex - 1))
 
                         ' Compares major, then minor, then build. A file counts only when it
-                        ' is strictly higher. For example, 1.5.0 beats 1.4.27 on minor.
+                        ' is strictly higher than the running version and than every file that
+                        ' counted before it. For example, 1.5.0 beats 1.4.27 on minor.
                         If iMajor >= Major Then
                             If iMajor > Major Then
                                 oFound = True
@@ -108,6 +109,11 @@ Public Class CurrentVersion
                                     End If
                                 End If
                             End If
+                        End If
+                        If sVersion = sfileVersion Then
+                            Major = iMajor
+                            Minor = iMinor
+                            Build = iBuild
                         End If
                     End If
                 End If

@@ -21,6 +21,8 @@ Partial Public Class Form1
             Try
 
                 NewFileFlush()
+                ' The holder takes this file's lines only, not those of a file opened before.
+                RichSaveHolder.Clear()
                 current_file = OpenFileDialog1.FileName
                 lFile.Text = current_file
                 Dim ReadingNumber As Integer = 0
@@ -80,7 +82,7 @@ Partial Public Class Form1
 
                 ' The value is the third comma field, so it cannot itself contain a comma. A
                 ' tagged line with fewer than three fields throws, and the outer Catch then skips
-                ' every later step of the load.
+                ' every later step of the load and says why.
                 For s As Integer = 0 To RichSaveHolder.Lines.Length - 1
 
                     If (RichSaveHolder.Lines(s).IndexOf("x1x,") > -1) Then
@@ -288,13 +290,12 @@ Partial Public Class Form1
                     ' lines, so those indices were not shifted by it.
                     RichSaveHolder.AppendText(base64Data & vbNewLine)
                 End If
+                ' Only a load that finished clears the flag.
+                is_Dirty = False
 
             Catch ex As Exception
-
+                MessageBox.Show("The file could not be read: " & ex.Message)
             End Try
-            ' This runs whenever a file was chosen, whether the load finished or stopped in the
-            ' Catch.
-            is_Dirty = False
         End If
     End Sub
 

@@ -352,11 +352,9 @@ Partial Public Class Form1
         Next
         'Write to file here
         Me.SaveFileDialog1.Filter = "VelvaVex, Geosystem Compatible (*.lst)|*.lst"
-        ' The dialog result is not checked; the code below only tests the file name.
-        SaveFileDialog1.ShowDialog()
-
-        ' The file is written only when the dialog leaves a non-empty file name.
-        If Not Me.SaveFileDialog1.FileName = "" Then
+        ' The file is written only when the dialog closes with Save and a non-empty file name, so a
+        ' cancel leaves the file that an earlier save named alone.
+        If SaveFileDialog1.ShowDialog() = DialogResult.OK AndAlso Not Me.SaveFileDialog1.FileName = "" Then
             ' File number 1 is also used by SaveFile, so it must be closed before either routine
             ' opens it again. PrintLine adds a line break after the whole text.
             FileOpen(1, Me.SaveFileDialog1.FileName, OpenMode.Output)
@@ -489,13 +487,12 @@ Partial Public Class Form1
                 FileClose(1)
                 ' A save stops the practice simulation from advancing.
                 testRunning = False
+                ' Only a written file clears the dirty flag.
+                is_Dirty = False
                 MessageBox.Show("Data saved to file: " & current_file)
             Catch ex As Exception
                 MessageBox.Show("Error ws6 " & ex.ToString & " // File: " & current_file)
             End Try
         End If
-        ' The dirty flag is cleared whether or not the save succeeded, and also when no file is
-        ' open.
-        is_Dirty = False
     End Sub
 End Class 'Form1

@@ -29,14 +29,14 @@ Partial Public Class Form1
                     PrintLine(1, RichSaveHolder.Text)
 
                     FileClose(1)
+                    ' Only a written file clears the flag, not a cancelled dialog or an error.
+                    is_Dirty = False
                 End If
 
             Catch ex As Exception
                 MessageBox.Show("Error ws0:  " + ex.ToString)
             End Try
         End If
-        ' This runs on every path, including no file, a cancelled dialog and an error.
-        is_Dirty = False
 
     End Sub
 
@@ -293,7 +293,9 @@ Partial Public Class Form1
             LtNdial.Text = ""
             btnOpenPorts.Visible = True
             btnClosePorts.Visible = False
-            portsOpen = False
+            ' When the box was unchecked because the port is open, the port stays open, and
+            ' NewFileFlush shows it so.
+            portsOpen = PortSerial.IsOpen
             NewFileFlush()
 
             CheckDev.BackColor = Color.Beige

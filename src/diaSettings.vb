@@ -46,11 +46,17 @@ Public Class diaSettings
             CheckBoxMotor.Checked = False
         End If
 
-        ' Any stored value other than "English", including an empty one, shows as Metric.
+        ' Any stored value other than "English", including an empty one, shows as Metric, and
+        ' any length unit other than "cm" as mm.
         If My.Settings1.Default.UNITS = "English" Then
             rbEnglish.Checked = True
         Else
             rbMetric.Checked = True
+        End If
+        If My.Settings1.Default.UNITS_LENGTH = "cm" Then
+            rbMetricCM.Checked = True
+        Else
+            rbMetricMM.Checked = True
         End If
 
         TextBox1.Text = My.Settings1.Default.CompanyName
@@ -80,7 +86,9 @@ Public Class diaSettings
     End Sub
 
     Private Sub diaSettings_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        Me.DialogResult = DialogResult.Cancel
+        If Me.DialogResult <> DialogResult.OK Then
+            Me.DialogResult = DialogResult.Cancel
+        End If
     End Sub
 
     ''' <summary>

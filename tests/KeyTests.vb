@@ -88,7 +88,13 @@ Public Class KeyTests
                     File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.00.0.msi"), "")
                     AnswerMessage(messages)
                     f.CheckForUpdatesToolStripMenuItem.PerformClick()
-                    Assert.Equal({"An update is available: GC-PRINERIA-1.2.0.msi", "No update is available.", "An update is available: GC-PRINERIA-1.0.1.msi"}, messages)
+
+                    ' Listed first, 1.10.0 is higher than the 1.9.0 after it.
+                    File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.10.0.msi"), "")
+                    File.WriteAllText(Path.Combine(folder, "GKW", "GC-PRINERIA-1.9.0.msi"), "")
+                    AnswerMessage(messages)
+                    f.CheckForUpdatesToolStripMenuItem.PerformClick()
+                    Assert.Equal({"An update is available: GC-PRINERIA-1.2.0.msi", "No update is available.", "An update is available: GC-PRINERIA-1.0.1.msi", "An update is available: GC-PRINERIA-1.10.0.msi"}, messages)
                     f.Close()
                 Finally
                     server.Kill()

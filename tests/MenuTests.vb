@@ -79,6 +79,22 @@ Public Class MenuTests
                 f.NewToolStripMenuItem.PerformClick()
                 Assert.Equal(0, f.ListView1.Items.Count)
                 Assert.Equal("", f.tSoil.Text)
+
+                ' A file whose date does not read stops the load and says so.
+                Dim bad As String = WriteTestFile("bad.trx")
+                File.WriteAllText(bad, File.ReadAllText(bad).Replace("12/15/2026", "someday"))
+                messages.Clear()
+                AnswerFile(bad, Sub() AnswerMessage(messages))
+                f.OpenToolStripMenuItem.PerformClick()
+                Pump(1, Function() messages.Count > 0)
+                Assert.StartsWith("The file could not be read: ", messages.Single())
+                ' A good file opens after it.
+                Dim messageTimer As Timer = Nothing
+                AnswerFile(path, Sub() messageTimer = AnswerMessage(messages))
+                f.OpenToolStripMenuItem.PerformClick()
+                messageTimer.Stop()
+                Assert.Single(messages)
+                Assert.Equal(3, f.ListView1.Items.Count)
                 f.Close()
             End Sub)
     End Sub
@@ -89,8 +105,11 @@ Public Class MenuTests
             Sub()
                 Dim f As PRINERIA.Form1 = NewForm1()
                 Global.PRINERIA.My.Settings1.Default.Keyboards = True
+                Global.PRINERIA.My.Settings1.Default.UNITS_LENGTH = "cm"
+                Dim showsCm As Boolean
                 Answer(Sub(dialog)
                            Dim settings As PRINERIA.diaSettings = dialog
+                           showsCm = settings.rbMetricCM.Checked
                            settings.rbMetric.Checked = True
                            settings.CheckBoxMotor.Checked = False
                            ' The company name typed on the popup keyboard, closed with ENTER-TAB.
@@ -109,6 +128,10 @@ Public Class MenuTests
                 Assert.Equal("SAMPLE Diameter, mm:", f.Label11.Text)
                 Assert.False(f.pMotorRetrofit.Visible)
                 Assert.Equal("LAB", Global.PRINERIA.My.Settings1.Default.CompanyName)
+                Assert.True(showsCm)
+                ' Save & Close answers OK to the one who opened the dialog.
+                Answer(Sub(dialog) CType(dialog, PRINERIA.diaSettings).OK_Button.PerformClick())
+                Assert.Equal(DialogResult.OK, New PRINERIA.diaSettings().ShowDialog())
                 f.Close()
             End Sub)
     End Sub

@@ -62,6 +62,14 @@ Public Class SerialTests
                     Pump(2.6)
                     f.ButtonStop.PerformClick()
                     Assert.InRange(f.ListView1.Items.Count, 2, 3)
+                    ' Practice is refused while the port is open, each time it is checked.
+                    Dim messages As New List(Of String)
+                    For Each attempt As Integer In {1, 2}
+                        AnswerMessage(messages)
+                        f.CheckDev.Checked = True
+                    Next
+                    Assert.Equal(2, messages.Count)
+                    Assert.False(f.TimerPractice.Enabled)
                     f.btnClosePorts.PerformClick()
                     Assert.False(f.PortSerial.IsOpen)
                     Assert.Equal("Port Closed", f.LabelPort.Text)
