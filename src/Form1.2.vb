@@ -365,8 +365,13 @@ Partial Public Class Form1
             End If
         Next
 
-        ' display drawing on pictureBox
+        ' display drawing on pictureBox, and release the chart it replaces and the drawing tools
+        Dim oldbmp As Image = PictureBox1.Image
         PictureBox1.Image = newbmp
+        If oldbmp IsNot Nothing Then oldbmp.Dispose()
+        For Each tool As IDisposable In {G, pen0, pen1, pen2, pen3, pen4, bText, smText}
+            tool.Dispose()
+        Next
     End Sub
 
 End Class

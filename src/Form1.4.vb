@@ -9,9 +9,9 @@ Partial Public Class Form1
             If Me.ListView1.Items.Count <= 13 Then
                 numPages = 1
             Else
-                ' The first page holds 13 rows and each later page 44, so 30 rows give Int(17 /
-                ' 44) + 2 = 2 pages and 60 rows give Int(47 / 44) + 2 = 3 pages.
-                numPages = CInt(Int((Me.ListView1.Items.Count - 13) / 44) + 2)
+                ' The first page holds 13 rows and each later page 44, so 30 rows give Int(16 /
+                ' 44) + 2 = 2 pages, 57 rows Int(43 / 44) + 2 = 2 and 60 rows Int(46 / 44) + 2 = 3.
+                numPages = CInt(Int((Me.ListView1.Items.Count - 14) / 44) + 2)
             End If
             Try
                 PrintDocument1.DefaultPageSettings = PrintPageSettings
@@ -33,8 +33,8 @@ Partial Public Class Form1
                 numPages = 1
             Else
                 ' Same page count as the preview: 13 rows on the first page, then 44 per page, so
-                ' 60 rows give Int(47 / 44) + 2 = 3 pages.
-                numPages = CInt(Int((Me.ListView1.Items.Count - 13) / 44) + 2)
+                ' 60 rows give Int(46 / 44) + 2 = 3 pages.
+                numPages = CInt(Int((Me.ListView1.Items.Count - 14) / 44) + 2)
             End If
             Try
                 PrintDocument1.DefaultPageSettings = PrintPageSettings

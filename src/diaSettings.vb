@@ -118,7 +118,9 @@ Public Class diaSettings
         OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             ' The logo is kept in settings as Base64 text rather than as a file path.
-            My.Settings1.Default.COMPANY_LOGO = GetStringFromImage(Image.FromFile(OpenFileDialog1.FileName))
+            Using logo As Image = Image.FromFile(OpenFileDialog1.FileName)
+                My.Settings1.Default.COMPANY_LOGO = GetStringFromImage(logo)
+            End Using
             My.Settings1.Default.Save()
             ' The preview is decoded from the stored string, so it shows exactly what was saved.
             PictureBox1.Image = GetImageFromString(My.Settings1.Default.COMPANY_LOGO)

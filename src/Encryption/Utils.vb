@@ -17,10 +17,9 @@ Namespace Encryption
             If hexEncoded Is Nothing OrElse hexEncoded.Length = 0 Then Return Nothing
 
             Try
-                ' Length / 2 is a Double, and Convert.ToInt32 rounds halves to even. A length of 5
-                ' gives 2, so the last character is dropped. A length of 7 gives 4, and the
-                ' Substring then fails.
-                Dim len As Int32 = Convert.ToInt32(hexEncoded.Length / 2)
+                ' An odd length counts its last character as a pair of its own, and the Substring
+                ' then fails.
+                Dim len As Int32 = (hexEncoded.Length + 1) \ 2
                 Dim r As Byte() = New Byte(len - 1) {}
                 For i As Int32 = 0 To len - 1
                     r(i) = Convert.ToByte(hexEncoded.Substring(i * 2, 2), 16)
