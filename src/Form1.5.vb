@@ -404,11 +404,6 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Each motor command reopens the port at 9600 baud, 8N1, from BoxMotorPort. It sends its pair
-    ''' of codes 500 ms apart and closes the port again. The sleep blocks the UI thread. Any
-    ''' failure, including no port selected, is shown only in LabelPort.
-    ''' </summary>
-    ''' <summary>
     ''' Sets a port to 9600 baud, 8N1, on the named device.
     ''' </summary>
     Private Sub SetPortSettings(port As IO.Ports.SerialPort, portName As String)
@@ -421,6 +416,11 @@ Partial Public Class Form1
         End With
     End Sub
 
+    ''' <summary>
+    ''' Each motor command reopens the port at 9600 baud, 8N1, from BoxMotorPort. It sends its pair
+    ''' of codes 500 ms apart and closes the port again. The sleep blocks the UI thread. Any
+    ''' failure, including no port selected, is shown only in LabelPort.
+    ''' </summary>
     Private Sub MotorUP()
         Try
             If PortMotor.IsOpen Then PortMotor.Close()
