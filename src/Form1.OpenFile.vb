@@ -25,8 +25,8 @@ Partial Public Class Form1
                 RichSaveHolder.Clear()
                 current_file = OpenFileDialog1.FileName
                 lFile.Text = current_file
-                Dim ReadingNumber As Integer = 0
-                Dim StressStrain As Integer = 0
+                Dim firstReadingLine As Integer = 0
+                Dim lastReadingLine As Integer = 0
 
                 Dim filelines As String()
                 ' The whole file is read at once. Lines are then split between RichSaveHolder and
@@ -214,10 +214,10 @@ Partial Public Class Form1
                         ' The readings table starts on the line after this header and ends on the
                         ' line before the dashed separator. With the header at 20 and the
                         ' separator at 41, rows 21 to 40 are listed.
-                        ReadingNumber = s + 1
+                        firstReadingLine = s + 1
 
                     ElseIf (RichSaveHolder.Lines(s).IndexOf(",-----------,------------") > -1) Then
-                        StressStrain = s - 1
+                        lastReadingLine = s - 1
 
 
                     ElseIf (RichSaveHolder.Lines(s).IndexOf("x31x,") > -1) Then
@@ -270,7 +270,7 @@ Partial Public Class Form1
                 AddTableColumns()
                 ' Each row between the two markers needs at least seven comma-separated fields, or
                 ' the exception ends the load at that row.
-                For s As Integer = ReadingNumber To StressStrain
+                For s As Integer = firstReadingLine To lastReadingLine
                     Dim item As ListViewItem =
                         ListView1.Items.Add(Split(RichSaveHolder.Lines(s), ",")(0))
                     item.SubItems.Add(Split(RichSaveHolder.Lines(s), ",")(1))

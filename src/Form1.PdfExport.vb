@@ -524,25 +524,25 @@ Partial Public Class Form1
                     ' culture and throws on blank or non-numeric text, which lands in the Catch
                     ' before the file is saved.
                     For i As Integer = 1 To ListView1.Items.Count - 1 ' this draws the displacement chart.
-                        Dim forcex1 As Decimal = CDec(ListView1.Items(i).SubItems(4).Text)
-                        Dim forcey1 As Decimal = CDec(ListView1.Items(i - 1).SubItems(4).Text)
+                        Dim currentStress As Decimal = CDec(ListView1.Items(i).SubItems(4).Text)
+                        Dim previousStress As Decimal = CDec(ListView1.Items(i - 1).SubItems(4).Text)
 
                         If CheckStrain.Checked = True Then
-                            Dim strainx1 As Decimal = CDec(ListView1.Items(i).SubItems(5).Text)
-                            Dim strainy1 As Decimal = CDec(ListView1.Items(i - 1).SubItems(5).Text)
+                            Dim currentStrain As Decimal = CDec(ListView1.Items(i).SubItems(5).Text)
+                            Dim previousStrain As Decimal = CDec(ListView1.Items(i - 1).SubItems(5).Text)
                             ' Worked point on the 28 point grid: strain 3 with xDivFactor 10 gives
                             ' (3 / 50) * 20 * 14 * 10 = 168, so x = 42 + 168 + 70 = 280, the line
                             ' labelled 3.0. Stress 30 with yDivFactor 100 gives (30 / 5000) * 10 *
                             ' 28 * 100 = 168, so y = 308 - 168 + 315 = 455, the row labelled 30.
                             ' CInt rounds to whole points, halves to even. Values are not clipped,
                             ' so negatives or values past the top label draw outside the grid.
-                            XG.DrawLine(pen_blue, (3 * boxIncW_half) + CInt(((strainy1 / 50) * 20 * boxIncW_half) * xDivFactor) + dist_LeftSide, (11 * boxIncH_Y) - CInt(((forcey1 / 5000) * 10 * boxIncH_Y) * yDivFactor) + dist_topSIDE, (3 * boxIncW_half) + CInt(((strainx1 / 50) * 20 * boxIncW_half) * xDivFactor) + dist_LeftSide, (11 * boxIncH_Y) - CInt(((forcex1 / 5000) * 10 * boxIncH_Y) * yDivFactor) + dist_topSIDE)
+                            XG.DrawLine(pen_blue, (3 * boxIncW_half) + CInt(((previousStrain / 50) * 20 * boxIncW_half) * xDivFactor) + dist_LeftSide, (11 * boxIncH_Y) - CInt(((previousStress / 5000) * 10 * boxIncH_Y) * yDivFactor) + dist_topSIDE, (3 * boxIncW_half) + CInt(((currentStrain / 50) * 20 * boxIncW_half) * xDivFactor) + dist_LeftSide, (11 * boxIncH_Y) - CInt(((currentStress / 5000) * 10 * boxIncH_Y) * yDivFactor) + dist_topSIDE)
                         Else
-                            Dim dispx1 As Decimal = CDec(ListView1.Items(i).SubItems(3).Text)
-                            Dim dispy1 As Decimal = CDec(ListView1.Items(i - 1).SubItems(3).Text)
+                            Dim currentDispl As Decimal = CDec(ListView1.Items(i).SubItems(3).Text)
+                            Dim previousDispl As Decimal = CDec(ListView1.Items(i - 1).SubItems(3).Text)
                             ' Same mapping as the strain branch, fed from the displacement column.
                             ' Its full scale is the top label from the penetration ladder.
-                            XG.DrawLine(pen_blue, (3 * boxIncW_half) + CInt(((dispy1 / 50) * 20 * boxIncW_half) * xDivFactor) + dist_LeftSide, (11 * boxIncH_Y) - CInt(((forcey1 / 5000) * 10 * boxIncH_Y) * yDivFactor) + dist_topSIDE, (3 * boxIncW_half) + CInt(((dispx1 / 50) * 20 * boxIncW_half) * xDivFactor) + dist_LeftSide, (11 * boxIncH_Y) - CInt(((forcex1 / 5000) * 10 * boxIncH_Y) * yDivFactor) + dist_topSIDE)
+                            XG.DrawLine(pen_blue, (3 * boxIncW_half) + CInt(((previousDispl / 50) * 20 * boxIncW_half) * xDivFactor) + dist_LeftSide, (11 * boxIncH_Y) - CInt(((previousStress / 5000) * 10 * boxIncH_Y) * yDivFactor) + dist_topSIDE, (3 * boxIncW_half) + CInt(((currentDispl / 50) * 20 * boxIncW_half) * xDivFactor) + dist_LeftSide, (11 * boxIncH_Y) - CInt(((currentStress / 5000) * 10 * boxIncH_Y) * yDivFactor) + dist_topSIDE)
                         End If
                     Next
 

@@ -283,19 +283,19 @@ Partial Public Class Form1
         Dim DataPt As String
 
         Dim Time As String
-        Dim Disp As String
-        Dim Pore As String
+        Dim Force As String
+        Dim Displ As String
         Dim PW As String
-        Dim DS As String
+        Dim Stress As String
         Dim dp_pt As Integer
 
         Dim sTime As String
-        Dim sDisp As String
-        Dim sPore As String
+        Dim sForce As String
+        Dim sDispl As String
         Dim sPW As String
-        Dim sDS As String
+        Dim sStrain As String
 
-        Dim spDisp As String
+        Dim sStress As String
 
         Dim tstart As Integer = 0
         For cnt = 11 To Me.RichSaveHolder.Lines.Length - 2
@@ -319,13 +319,13 @@ Partial Public Class Form1
                     sTime = "                                   " & Time
                     sTime = sTime.Remove(0, sTime.Length - 9)
 
-                    Pore = Split(tmpline, ",")(3)
-                    sPore = "                                   " & Pore
-                    sPore = sPore.Remove(0, sPore.Length - 9)
+                    Displ = Split(tmpline, ",")(3)
+                    sDispl = "                                   " & Displ
+                    sDispl = sDispl.Remove(0, sDispl.Length - 9)
 
-                    Disp = Split(tmpline, ",")(2)
-                    sDisp = "                                   " & Disp
-                    sDisp = sDisp.Remove(0, sDisp.Length - 8)
+                    Force = Split(tmpline, ",")(2)
+                    sForce = "                                   " & Force
+                    sForce = sForce.Remove(0, sForce.Length - 8)
 
                     PW = "0.000"
                     sPW = "                                   " & PW
@@ -334,17 +334,17 @@ Partial Public Class Form1
                     ' Field 4 is multiplied by 144 and divided by 1000 and rounded to 3 decimals,
                     ' e.g. 10 becomes 1.44. That is the psi to ksf conversion that matches the
                     ' (ksf) header. A non-numeric value makes CDec throw.
-                    DS = CStr(Math.Round(CDec(Split(tmpline, ",")(4)) * 144 / 1000, 3))
-                    spDisp = "                                   " & DS
-                    spDisp = spDisp.Remove(0, spDisp.Length - 8)
+                    Stress = CStr(Math.Round(CDec(Split(tmpline, ",")(4)) * 144 / 1000, 3))
+                    sStress = "                                   " & Stress
+                    sStress = sStress.Remove(0, sStress.Length - 8)
 
-                    Dim force As String = Split(tmpline, ",")(5)
-                    sDS = "                                   " & force
-                    sDS = sDS.Remove(0, sDS.Length - 9)
+                    Dim Strain As String = Split(tmpline, ",")(5)
+                    sStrain = "                                   " & Strain
+                    sStrain = sStrain.Remove(0, sStrain.Length - 9)
 
                     ' The columns are written in this fixed order: point, time, field 3, field 2,
                     ' the constant 0.000, field 5, then the converted field 4.
-                    Me.txtGSholder.Text &= DataPt & sTime & sPore & sDisp & sPW & sDS & spDisp & vbCrLf
+                    Me.txtGSholder.Text &= DataPt & sTime & sDispl & sForce & sPW & sStrain & sStress & vbCrLf
                 Else
                     tstart = cnt
                 End If

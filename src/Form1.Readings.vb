@@ -78,7 +78,7 @@ Partial Public Class Form1
         ChangeBackColors(1)
         traveldrops = 0
 
-        previous_Sstress = 0
+        previous_load = 0
         PracticeLoad = 0
         PracticeDispl = 0
         PracticePore = 0
@@ -671,12 +671,12 @@ Partial Public Class Form1
     ''' tick, and LtNload_TextChanged for the first point on the descent.
     ''' </summary>
     Private Sub RecordReading()
-        Dim peaknewstop As Decimal
+        Dim peakDropStop As Decimal
         Dim strainstop As Decimal
 
         ' These implicit conversions throw InvalidCastException if either box holds non-numeric
         ' text.
-        peaknewstop = TextStopPeak.Text
+        peakDropStop = TextStopPeak.Text
         strainstop = TextStopStrain.Text
 
         ReadingNo += 1
@@ -687,15 +687,15 @@ Partial Public Class Form1
         travel = Abs(curdial - startDial)
 
         Dim etime As Decimal
-        Dim tempsstress As Decimal
+        Dim tempStress As Decimal
         Dim tempStrain As Decimal
 
         etime = actualET
         ' Metric load is kN over area in cm2, and 1 kN/cm2 = 10 MPa, hence the factor
         ' of 10. For example, 2.5 kN on 19.63 cm2 gives 2.5 / 19.63 * 10 = 1.2736 MPa.
-        tempsstress = Round(curload / Area, 2)
+        tempStress = Round(curload / Area, 2)
         If My.Settings1.Default.UNITS = "Metric" Then
-            tempsstress = Round(curload / Area * 10, 4)
+            tempStress = Round(curload / Area * 10, 4)
         End If
         ' Strain is in percent of sample height. For example, 0.12 travel on 2.8
         ' height gives 4.29. Area and sheight must be nonzero, because Decimal
@@ -708,8 +708,8 @@ Partial Public Class Form1
             peakLoad = curload
             tStability.Text = peakLoad.ToString
             tFlow.Text = travel.ToString
-            peakStress = tempsstress
-            tpStress.Text = tempsstress.ToString
+            peakStress = tempStress
+            tpStress.Text = tempStress.ToString
             peakStrain = tempStrain
             tpStrain.Text = tempStrain.ToString
 
@@ -720,13 +720,13 @@ Partial Public Class Form1
         Else
 
             ' traveldrops counts logged loads that are neither a new peak nor at least
-            ' the previous logged load. previous_Sstress holds a load, not a stress.
-            If curload < previous_Sstress Then
+            ' the previous logged load.
+            If curload < previous_load Then
                 traveldrops += 1
             End If
 
         End If
-        previous_Sstress = curload
+        previous_load = curload
 
         Dim LoadDisplayedinListbox As Decimal
         Dim TravelDisplayedinListbox As Decimal
@@ -734,7 +734,7 @@ Partial Public Class Form1
 
         LoadDisplayedinListbox = curload
         TravelDisplayedinListbox = travel
-        StressDisplayedinListbox = tempsstress
+        StressDisplayedinListbox = tempStress
 
 
         If My.Settings1.Default.UNITS <> "English" Then
@@ -748,19 +748,19 @@ Partial Public Class Form1
         tpDisplacement.Text = TravelDisplayedinListbox.ToString()
 
         Dim StringET As String
-        Dim StringTap As String
-        Dim StringCrseries As String
+        Dim StringPore As String
+        Dim StringStress As String
 
         StringET = Format(etime, "0.0")
 
-        StringTap = "n/a"
+        StringPore = "n/a"
 
-        If IsNumeric(tNloadPressure.Text) Then StringTap = Format(CDec(tNloadPressure.Text), "0.0")
+        If IsNumeric(tNloadPressure.Text) Then StringPore = Format(CDec(tNloadPressure.Text), "0.0")
 
-        StringCrseries = Format(StressDisplayedinListbox, "0.0")
+        StringStress = Format(StressDisplayedinListbox, "0.0")
 
         If My.Settings1.Default.UNITS <> "English" Then
-            StringCrseries = Format(StressDisplayedinListbox, "0.0000")
+            StringStress = Format(StressDisplayedinListbox, "0.0000")
         End If
 
         Dim item As ListViewItem
@@ -768,10 +768,10 @@ Partial Public Class Form1
         item.SubItems.Add(StringET)
         item.SubItems.Add(LoadDisplayedinListbox.ToString)
         item.SubItems.Add(TravelDisplayedinListbox.ToString)
-        item.SubItems.Add(StringCrseries)
+        item.SubItems.Add(StringStress)
         item.SubItems.Add(tempStrain.ToString)
         'not done when change to cd curve
-        item.SubItems.Add(StringTap)
+        item.SubItems.Add(StringPore)
 
         Dim lastitem As Integer
         ListView1.Focus()
@@ -797,10 +797,10 @@ Partial Public Class Form1
         ' to RichSaveHolder. SaveAsFile writes that holder out, so the two must stay
         ' in step.
         Dim writer As New System.IO.StreamWriter(lFile.Text, True)
-        writer.WriteLine(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString.ToString + ", " + TravelDisplayedinListbox.ToString + ", " + StringCrseries + ", " + tempStrain.ToString + ", " + StringTap)
+        writer.WriteLine(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString.ToString + ", " + TravelDisplayedinListbox.ToString + ", " + StringStress + ", " + tempStrain.ToString + ", " + StringPore)
 
         RichSaveHolder.AppendText(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString.ToString _
-                                  + ", " + TravelDisplayedinListbox.ToString + ", " + StringCrseries + ", " + tempStrain.ToString + ", " + StringTap + vbCrLf)
+                                  + ", " + TravelDisplayedinListbox.ToString + ", " + StringStress + ", " + tempStrain.ToString + ", " + StringPore + vbCrLf)
 
         writer.Close()
 
@@ -816,7 +816,7 @@ Partial Public Class Form1
                 ' The auto-stop threshold is in load units below the recorded peak.
                 ' For example, peak 250 with drops 20 stops at 230 or less. The strain
                 ' option stops once strain exceeds the percent in TextStopStrain.
-                If curload <= (peakLoad - peaknewstop) Then
+                If curload <= (peakLoad - peakDropStop) Then
                     Call ButtonStop_Click(Nothing, Nothing)
                 End If
             Else

@@ -58,7 +58,7 @@ Partial Public Class Form1
     Public unitLoad As String
     Public units As String
     Dim traveldrops As Integer
-    Dim previous_Sstress As Decimal
+    Dim previous_load As Decimal
     Dim actualPeakLoad As Decimal
     Dim peakreached As Boolean
     Dim actualET As Decimal
