@@ -42,9 +42,8 @@ Public Class CurrentVersion
             Dim oFound As Boolean = False
 
             ' ------------------------------------------------------------ Load the list contents of directory
-            ' ---- [1] Create the array lists.
+            ' ---- Create the array list.
             Dim aName As New List(Of String) ' the array list for the side by side versions of the files shown....can be any capacity
-            Dim aPath As New List(Of String)
 
             ' retrieve directory listing.
             Dim ftpRequest As FtpWebRequest = Net.WebRequest.Create(My.Settings1.Default.UpdateServer)
@@ -58,16 +57,13 @@ Public Class CurrentVersion
             Using reader As StreamReader = New StreamReader(ftpRequest.GetResponse.GetResponseStream)
                 Dim fileItem As String = reader.ReadLine
                 While fileItem IsNot Nothing
-                    aPath.Add(fileItem.Trim)
+                    aName.Add(fileItem.Trim)
                     fileItem = reader.ReadLine
                 End While
             End Using
 
-            ' get the files from the site
-            aName.AddRange(From f In aPath Select f)
-
             ' check each file name in the listing.
-            For ArrayRec As Integer = 0 To aName.ToArray.Length - 1
+            For ArrayRec As Integer = 0 To aName.Count - 1
                 Dim sFN As String = aName(ArrayRec) ' the name of the file name.
 
                 ' Skips the installer of the running version and any file without this prefix.
@@ -78,7 +74,6 @@ Public Class CurrentVersion
                         Dim sProductVersion As String = sFN.Replace(sName & "-PRINERIA-", "").Replace(".msi", "")
                         ' ProductVersion is Major.Minor.Build.Revision
 
-                        Dim sfileVersion As String = sFN
                         sBuild = sProductVersion
 
                         StartIndex = sBuild.IndexOf(".")
@@ -95,22 +90,22 @@ Public Class CurrentVersion
                         If iMajor >= Major Then
                             If iMajor > Major Then
                                 oFound = True
-                                sVersion = sfileVersion
+                                sVersion = sFN
                             Else
                                 If iMinor >= Minor Then
                                     If iMinor > Minor Then
                                         oFound = True
-                                        sVersion = sfileVersion
+                                        sVersion = sFN
                                     Else
-                                        If iBuild >= Build AndAlso iBuild > Build Then
+                                        If iBuild > Build Then
                                             oFound = True
-                                            sVersion = sfileVersion
+                                            sVersion = sFN
                                         End If
                                     End If
                                 End If
                             End If
                         End If
-                        If sVersion = sfileVersion Then
+                        If sVersion = sFN Then
                             Major = iMajor
                             Minor = iMinor
                             Build = iBuild

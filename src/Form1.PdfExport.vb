@@ -238,7 +238,7 @@ Partial Public Class Form1
                     ' on every second row, so each labelled step is one fifth of the top value.
                     ' These limits must match the yDivFactor ladder below; if one list changes
                     ' without the other, the curve no longer agrees with its labels.
-                    If Convert.ToDouble(peakStress) < 0.1 Then
+                    If peakStress < 0.1 Then
                         ' A label baseline sits at its grid line minus a fifth of a row plus 8,
                         ' about 2.4 points below the line for a 28 point row. The leading spaces
                         ' push shorter numbers right toward the axis.
@@ -378,21 +378,21 @@ Partial Public Class Form1
                     ' and the axis title follow CheckStrain. The labels fit the curve only when
                     ' exactly one of the two boxes is checked.
                     If CheckPenetration.Checked = True Then
-                        If Convert.ToDouble(maxPenetration) < 0.1 Then
+                        If maxPenetration < 0.1 Then
                             XG.DrawString("0.00", time_fontSmall, XBrushes.Black, boxIncW_half * 2 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.02", time_fontSmall, XBrushes.Black, boxIncW_half * 6 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.04", time_fontSmall, XBrushes.Black, boxIncW_half * 10 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.06", time_fontSmall, XBrushes.Black, boxIncW_half * 14 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.08", time_fontSmall, XBrushes.Black, boxIncW_half * 18 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.10", time_fontSmall, XBrushes.Black, boxIncW_half * 22 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
-                        ElseIf Convert.ToDouble(maxPenetration) < 0.25 Then
+                        ElseIf maxPenetration < 0.25 Then
                             XG.DrawString("0.00", time_fontSmall, XBrushes.Black, boxIncW_half * 2 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.05", time_fontSmall, XBrushes.Black, boxIncW_half * 6 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.10", time_fontSmall, XBrushes.Black, boxIncW_half * 10 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.15", time_fontSmall, XBrushes.Black, boxIncW_half * 14 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.20", time_fontSmall, XBrushes.Black, boxIncW_half * 18 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.25", time_fontSmall, XBrushes.Black, boxIncW_half * 22 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
-                        ElseIf Convert.ToDouble(maxPenetration) < 0.5 Then
+                        ElseIf maxPenetration < 0.5 Then
                             XG.DrawString("0.00", time_fontSmall, XBrushes.Black, boxIncW_half * 2 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.10", time_fontSmall, XBrushes.Black, boxIncW_half * 6 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
                             XG.DrawString("0.20", time_fontSmall, XBrushes.Black, boxIncW_half * 10 + (boxIncW_half / 4) + dist_LeftSide, boxIncH_Y * 11 + (boxIncH_Y / 5) + dist_topSIDE + 8)
@@ -457,7 +457,7 @@ Partial Public Class Form1
                     Dim yDivFactor As Decimal = 1.0
                     Dim xDivFactor As Decimal = 1.0
 
-                    If Convert.ToDouble(peakStress) < 0.1 Then
+                    If peakStress < 0.1 Then
                         yDivFactor = 50000
                     ElseIf peakStress < 1 Then
                         yDivFactor = 5000
@@ -494,12 +494,12 @@ Partial Public Class Form1
                     End If
 
                     If CheckPenetration.Checked = True Then
-                        If Convert.ToDouble(maxPenetration) < 0.1 Then
+                        If maxPenetration < 0.1 Then
                             ' 0.1 * 500 = 50, the same full-scale product as every other x band.
                             xDivFactor = 500
-                        ElseIf Convert.ToDouble(maxPenetration) < 0.25 Then
+                        ElseIf maxPenetration < 0.25 Then
                             xDivFactor = 200
-                        ElseIf Convert.ToDouble(maxPenetration) < 0.5 Then
+                        ElseIf maxPenetration < 0.5 Then
                             xDivFactor = 100
                         ElseIf maxPenetration < 1 Then
                             xDivFactor = 50

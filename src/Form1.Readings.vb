@@ -50,9 +50,7 @@ Partial Public Class Form1
             ' Suggests the current name without its folder or extension. Replace removes
             ' every ".trx" in the name, so "A1.trx" gives "A1".
             Dim i As Integer = current_file.LastIndexOf("\")
-            Dim cf1 As String = current_file.Substring(i + 1, current_file.Length - i - 1)
-            Dim cf2 As String = cf1.Replace(".trx", "")
-            Return cf2
+            Return current_file.Substring(i + 1, current_file.Length - i - 1).Replace(".trx", "")
         End If
     End Function
 
@@ -738,10 +736,9 @@ Partial Public Class Form1
 
 
         If My.Settings1.Default.UNITS <> "English" Then
-            ' Multiplying by 1 changes nothing; these lines only round to 4 places.
-            StressDisplayedinListbox = Round(StressDisplayedinListbox * 1, 4)
-            TravelDisplayedinListbox = Round(TravelDisplayedinListbox * 1, 4)
-            LoadDisplayedinListbox = Round(LoadDisplayedinListbox * 1, 4)
+            StressDisplayedinListbox = Round(StressDisplayedinListbox, 4)
+            TravelDisplayedinListbox = Round(TravelDisplayedinListbox, 4)
+            LoadDisplayedinListbox = Round(LoadDisplayedinListbox, 4)
         End If
 
         maxPenetration = travel
@@ -797,9 +794,9 @@ Partial Public Class Form1
         ' to RichSaveHolder. SaveAsFile writes that holder out, so the two must stay
         ' in step.
         Dim writer As New System.IO.StreamWriter(lFile.Text, True)
-        writer.WriteLine(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString.ToString + ", " + TravelDisplayedinListbox.ToString + ", " + StringStress + ", " + tempStrain.ToString + ", " + StringPore)
+        writer.WriteLine(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString + ", " + TravelDisplayedinListbox.ToString + ", " + StringStress + ", " + tempStrain.ToString + ", " + StringPore)
 
-        RichSaveHolder.AppendText(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString.ToString _
+        RichSaveHolder.AppendText(ReadingNo.ToString() + ", " + StringET + ", " + LoadDisplayedinListbox.ToString _
                                   + ", " + TravelDisplayedinListbox.ToString + ", " + StringStress + ", " + tempStrain.ToString + ", " + StringPore + vbCrLf)
 
         writer.Close()

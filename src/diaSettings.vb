@@ -179,7 +179,6 @@ Public Class diaSettings
     ''' </summary>
     Private Sub DEVICE_TYPETextBox_Click(sender As Object, e As EventArgs) Handles DEVICE_TYPETextBox.Click
         If My.Settings1.Default.Keyboards Then
-            Dim strInput As String
             Dim frmKeyboard As New tsKeyboard()
             frmKeyboard.Text = "TESTING EQUIPMENT/DEVICE"
             frmKeyboard.Title = "TESTING EQUIPMENT/DEVICE"
@@ -187,53 +186,46 @@ Public Class diaSettings
             ' Equipment names are entered without forced capitals, unlike the company fields.
             frmKeyboard.CAPS = False
             If frmKeyboard.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
-                strInput = frmKeyboard.Data
-                DEVICE_TYPETextBox.Text = strInput
+                DEVICE_TYPETextBox.Text = frmKeyboard.Data
             End If
         End If
     End Sub
 
     Private Sub TextBox1_Click(sender As Object, e As EventArgs) Handles TextBox1.Click
         If My.Settings1.Default.Keyboards Then
-            Dim strInput As String
             Dim frmKeyboard As New tsKeyboard()
             frmKeyboard.Text = "COMPANY NAME"
             frmKeyboard.Title = "COMPANY NAME"
             frmKeyboard.exValue = TextBox1.Text
             frmKeyboard.CAPS = True
             If frmKeyboard.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
-                strInput = frmKeyboard.Data
-                TextBox1.Text = strInput
+                TextBox1.Text = frmKeyboard.Data
             End If
         End If
     End Sub
 
     Private Sub TextBox2_Click(sender As Object, e As EventArgs) Handles TextBox2.Click
         If My.Settings1.Default.Keyboards Then
-            Dim strInput As String
             Dim frmKeyboard As New tsKeyboard()
             frmKeyboard.Text = "COMPANY ADDRESS"
             frmKeyboard.Title = "COMPANY ADDRESS"
             frmKeyboard.exValue = TextBox2.Text
             frmKeyboard.CAPS = True
             If frmKeyboard.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
-                strInput = frmKeyboard.Data
-                TextBox2.Text = strInput
+                TextBox2.Text = frmKeyboard.Data
             End If
         End If
     End Sub
 
     Private Sub TextBox3_Click(sender As Object, e As EventArgs) Handles TextBox3.Click
         If My.Settings1.Default.Keyboards Then
-            Dim strInput As String
             Dim frmKeyboard As New tsKeyboard()
             frmKeyboard.Text = "COMPANY CITY, STATE ZIP"
             frmKeyboard.Title = "COMPANY CITY, STATE ZIP"
             frmKeyboard.exValue = TextBox3.Text
             frmKeyboard.CAPS = True
             If frmKeyboard.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
-                strInput = frmKeyboard.Data
-                TextBox3.Text = strInput
+                TextBox3.Text = frmKeyboard.Data
             End If
         End If
     End Sub
