@@ -17,16 +17,7 @@ Partial Public Class Form1
         If current_file <> "" Then
             SaveFileDialog1.Filter = "Prineria (*.pdf)|*.pdf"
 
-            If current_file = "" Then
-                SaveFileDialog1.FileName = tProject.Text & "PRINERIA " & tBoringPoint.Text
-            Else
-                ' The suggested name is the open file's name without its folder and with ".trx"
-                ' removed, so "C:\Tests\B-1.trx" becomes "B-1". With no backslash, LastIndexOf
-                ' gives -1 and the whole string is kept. Replace removes every ".trx" in the name,
-                ' not only a trailing one.
-                Dim i As Integer = current_file.LastIndexOf("\")
-                SaveFileDialog1.FileName = current_file.Substring(i + 1, current_file.Length - (i + 1)).Replace(".trx", "")
-            End If
+            SaveFileDialog1.FileName = SuggestedFileName()
 
             ' Cancelling leaves the method without creating a document or touching any file.
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
